@@ -35,4 +35,13 @@ Public Module Publics
     ''' </summary>
     Public MeltLetter(3) As String, uknumformat As New System.Globalization.CultureInfo("en-US")
 
+    ''' <summary>
+    ''' The modes that OperationMode holds, equal to the tab indexes of the main form.
+    ''' </summary>
+    Public Enum OperationModes
+        DirectReading = 0
+        HighAccuracy = 1
+        Dispersion = 2
+    End Enum
+
 End Module
