@@ -448,7 +448,7 @@ Partial Public Class frmMain
             directtxtobject.Text = ""
         End If
         txtDirectTemp.Text = Format(Publics.MelvizaTemp(0), "0.0")
-        txtHighTemp.Text = Format(Publics.MelvizaTemp(1), "0.0")
+        txtHighTemp.Text = Format(Publics.MelvizaTemp(0), "0.0")
 
     End Sub
 

@@ -2,10 +2,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub StartLoadsTheTablesAndSettingsAndRestoresTheLastTab()
-        melvavo.My.MySettings.Default.Reset()
-        melvavo.My.MySettings.Default.OperationMode = "2"
-        melvavo.My.MySettings.Default.Save()
-        Dim main As frmMain = StartMain(False)
+        Dim main As frmMain = StartMain(Sub() melvavo.My.MySettings.Default.OperationMode = "2")
 
         Assert.Equal(2, main.tabcontrolMain.SelectedIndex)
         Assert.Equal(11, Publics.NoOfLight)

@@ -15,15 +15,25 @@ Module Ui
     Private ReadOnly handled As New List(Of Form)
 
     ''' <summary>
-    ''' Closes the main form of an earlier test, resets the settings and the scale table, and shows
-    ''' the main form that the program's start shows.
+    ''' Closes the main form of an earlier test, resets the settings and the scale table, lets setUp
+    ''' change the settings, and shows the main form that the program's start shows.
     ''' </summary>
-    Public Function StartMain(Optional ByVal resetSettings As Boolean = True) As frmMain
+    Public Function StartMain(Optional ByVal setUp As Action = Nothing) As frmMain
         CloseMain()
-        If resetSettings Then
-            melvavo.My.MySettings.Default.Reset()
-            IO.File.Copy("ScaleTable.original.csv", "ScaleTable.csv", True)
-        End If
+        melvavo.My.MySettings.Default.Reset()
+        IO.File.Copy("ScaleTable.original.csv", "ScaleTable.csv", True)
+        If setUp IsNot Nothing Then setUp()
+        Return ShowMain()
+    End Function
+
+    ''' <summary>Closes the main form and starts it again with the settings it saved.</summary>
+    Public Function Restart() As frmMain
+        CloseMain()
+        melvavo.My.MySettings.Default.Reload()
+        Return ShowMain()
+    End Function
+
+    Private Function ShowMain() As frmMain
         Messages.Clear()
         Answer = DialogResult.Yes
         Dim main As frmMain = melvavo.My.MyProject.Forms.frmMain
@@ -87,6 +97,7 @@ Module Ui
             ElseIf dialogActions.Count > 0 Then
                 Dim action As Action(Of Form) = dialogActions.Dequeue()
                 dialog.BeginInvoke(New Action(Sub()
+                                                  dialog.DialogResult = DialogResult.None
                                                   action(dialog)
                                                   If dialog.Visible And dialog.DialogResult = DialogResult.None Then Finish(dialog, DialogResult.Cancel)
                                               End Sub))
