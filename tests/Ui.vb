@@ -90,6 +90,7 @@ Module Ui
         For Each shown As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
             If Not shown.Modal OrElse Not shown.Visible OrElse handled.Contains(shown) Then Continue For
             handled.Add(shown)
+            AddHandler shown.VisibleChanged, AddressOf Forget
             Dim dialog As Form = shown
             If dialog.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)))
@@ -109,8 +110,15 @@ Module Ui
     End Sub
 
     Private Sub Finish(ByVal dialog As Form, ByVal result As DialogResult)
-        handled.Remove(dialog)
         dialog.DialogResult = result
+    End Sub
+
+    ''' <summary>A dialog that closes may be shown again, and is then answered again.</summary>
+    Private Sub Forget(ByVal sender As Object, ByVal e As EventArgs)
+        Dim dialog As Form = DirectCast(sender, Form)
+        If dialog.Visible Then Exit Sub
+        handled.Remove(dialog)
+        RemoveHandler dialog.VisibleChanged, AddressOf Forget
     End Sub
 
 End Module
