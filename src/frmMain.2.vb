@@ -537,6 +537,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub butHighReference_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butHighReference.Click
+        AlterMelviza = 0
         frmReference.ShowDialog()
     End Sub
     ''' <summary>

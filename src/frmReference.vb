@@ -6,9 +6,9 @@ Public Class frmReference
         ' high accuracy or dispersion mode
 
         If AlterMelviza = 0 Then
-            ' Only dispersion mode numbers the first instrument. High accuracy keeps the plain
+            ' Only dispersion mode numbers the first instrument. High accuracy shows the plain
             ' title.
-            If OperationMode = OperationModes.Dispersion Then labMelviza.Text = "Melviza Refractometer (1)" 'high accuracy mode has no sub melviza refs
+            If OperationMode = OperationModes.Dispersion Then labMelviza.Text = "Melviza Refractometer (1)" Else labMelviza.Text = "Melviza Refractometer" 'high accuracy mode has no sub melviza refs
 
             labTemp.Text = MelvizaTemp(0).ToString("0.0")
             labWave.Text = WaveLen(0).ToString("0.0")
