@@ -121,4 +121,28 @@ Module Ui
         RemoveHandler dialog.VisibleChanged, AddressOf Forget
     End Sub
 
+    ''' <summary>
+    ''' Runs a print to the default printer, the PDF printer of the README, and returns the text of
+    ''' the PDF file that it writes.
+    ''' </summary>
+    Public Function PrintedText(ByVal print As Action) As String
+        Dim folder As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(folder)
+        Dim before As String() = IO.Directory.GetFiles(folder, "*.pdf")
+        Run(print)
+        Dim printedFile As String = Nothing
+        Dim waited As Integer = 0
+        While printedFile Is Nothing And waited < 60000
+            Threading.Thread.Sleep(500)
+            waited += 500
+            printedFile = IO.Directory.GetFiles(folder, "*.pdf").Except(before).FirstOrDefault()
+        End While
+        Assert.NotNull(printedFile)
+        Threading.Thread.Sleep(1000)
+        Dim reader As Process = Process.Start(New ProcessStartInfo("pdftotext", "-raw """ & printedFile & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = reader.StandardOutput.ReadToEnd()
+        reader.WaitForExit()
+        Return text
+    End Function
+
 End Module
