@@ -65,6 +65,10 @@ Public Class frmScales
             Next
             UDSFormat(i) = UDSFormat(i + 1)
             UDSStandard(i) = UDSStandard(i + 1)
+            UDSMin(i) = UDSMin(i + 1)
+            UDSMax(i) = UDSMax(i + 1)
+            UDSRImin(i) = UDSRImin(i + 1)
+            UDSRImax(i) = UDSRImax(i + 1)
         Next
 
         UDSAvailable -= 1
