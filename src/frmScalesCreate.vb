@@ -395,7 +395,7 @@ Public Class frmScalesCreate
                     line = sr.ReadLine
                     info = line.Split(","c)
 
-                    dp = New classUDS.datapoint(uds)
+                    dp = New classUDS.datapoint(tempuds)
                     dp.ri = CSng(Convert.ToDouble(info(0), Publics.uknumformat))
                     dp.actual = CSng(Convert.ToDouble(info(1), Publics.uknumformat))
 
