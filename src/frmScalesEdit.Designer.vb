@@ -52,7 +52,7 @@ Partial Class frmScalesEdit
         '
         'butOK
         '
-        Me.butOK.Location = New System.Drawing.Point(277, 12)
+        Me.butOK.Location = New System.Drawing.Point(427, 12)
         Me.butOK.Name = "butOK"
         Me.butOK.Size = New System.Drawing.Size(75, 26)
         Me.butOK.TabIndex = 12
@@ -62,7 +62,7 @@ Partial Class frmScalesEdit
         'butCancel
         '
         Me.butCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.butCancel.Location = New System.Drawing.Point(277, 44)
+        Me.butCancel.Location = New System.Drawing.Point(427, 44)
         Me.butCancel.Name = "butCancel"
         Me.butCancel.Size = New System.Drawing.Size(75, 26)
         Me.butCancel.TabIndex = 13
@@ -81,7 +81,7 @@ Partial Class frmScalesEdit
         '
         Me.txtName.Location = New System.Drawing.Point(102, 14)
         Me.txtName.Name = "txtName"
-        Me.txtName.Size = New System.Drawing.Size(140, 21)
+        Me.txtName.Size = New System.Drawing.Size(150, 21)
         Me.txtName.TabIndex = 0
         '
         'Label2
@@ -150,14 +150,14 @@ Partial Class frmScalesEdit
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(12, 152)
+        Me.Label6.Location = New System.Drawing.Point(217, 71)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(66, 13)
         Me.Label6.Text = "Constant D:"
         '
         'txtD
         '
-        Me.txtD.Location = New System.Drawing.Point(102, 149)
+        Me.txtD.Location = New System.Drawing.Point(307, 68)
         Me.txtD.Name = "txtD"
         Me.txtD.Size = New System.Drawing.Size(100, 21)
         Me.txtD.TabIndex = 5
@@ -165,14 +165,14 @@ Partial Class frmScalesEdit
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(12, 179)
+        Me.Label7.Location = New System.Drawing.Point(217, 98)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(66, 13)
         Me.Label7.Text = "Constant E:"
         '
         'txtE
         '
-        Me.txtE.Location = New System.Drawing.Point(102, 176)
+        Me.txtE.Location = New System.Drawing.Point(307, 95)
         Me.txtE.Name = "txtE"
         Me.txtE.Size = New System.Drawing.Size(100, 21)
         Me.txtE.TabIndex = 6
@@ -180,14 +180,14 @@ Partial Class frmScalesEdit
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(12, 206)
+        Me.Label8.Location = New System.Drawing.Point(217, 125)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(66, 13)
         Me.Label8.Text = "Constant F:"
         '
         'txtF
         '
-        Me.txtF.Location = New System.Drawing.Point(102, 203)
+        Me.txtF.Location = New System.Drawing.Point(307, 122)
         Me.txtF.Name = "txtF"
         Me.txtF.Size = New System.Drawing.Size(100, 21)
         Me.txtF.TabIndex = 7
@@ -195,14 +195,14 @@ Partial Class frmScalesEdit
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(12, 233)
+        Me.Label9.Location = New System.Drawing.Point(12, 152)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(84, 13)
         Me.Label9.Text = "Minimum value:"
         '
         'txtMin
         '
-        Me.txtMin.Location = New System.Drawing.Point(102, 230)
+        Me.txtMin.Location = New System.Drawing.Point(102, 149)
         Me.txtMin.Name = "txtMin"
         Me.txtMin.Size = New System.Drawing.Size(100, 21)
         Me.txtMin.TabIndex = 8
@@ -210,14 +210,14 @@ Partial Class frmScalesEdit
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(12, 260)
+        Me.Label10.Location = New System.Drawing.Point(217, 152)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(84, 13)
         Me.Label10.Text = "Maximum value:"
         '
         'txtMax
         '
-        Me.txtMax.Location = New System.Drawing.Point(102, 257)
+        Me.txtMax.Location = New System.Drawing.Point(307, 149)
         Me.txtMax.Name = "txtMax"
         Me.txtMax.Size = New System.Drawing.Size(100, 21)
         Me.txtMax.TabIndex = 9
@@ -225,14 +225,14 @@ Partial Class frmScalesEdit
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(12, 287)
+        Me.Label11.Location = New System.Drawing.Point(12, 179)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(66, 13)
         Me.Label11.Text = "Minimum RI:"
         '
         'txtRImin
         '
-        Me.txtRImin.Location = New System.Drawing.Point(102, 284)
+        Me.txtRImin.Location = New System.Drawing.Point(102, 176)
         Me.txtRImin.Name = "txtRImin"
         Me.txtRImin.Size = New System.Drawing.Size(100, 21)
         Me.txtRImin.TabIndex = 10
@@ -240,14 +240,14 @@ Partial Class frmScalesEdit
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(12, 314)
+        Me.Label12.Location = New System.Drawing.Point(217, 179)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(66, 13)
         Me.Label12.Text = "Maximum RI:"
         '
         'txtRImax
         '
-        Me.txtRImax.Location = New System.Drawing.Point(102, 311)
+        Me.txtRImax.Location = New System.Drawing.Point(307, 176)
         Me.txtRImax.Name = "txtRImax"
         Me.txtRImax.Size = New System.Drawing.Size(100, 21)
         Me.txtRImax.TabIndex = 11
@@ -258,7 +258,7 @@ Partial Class frmScalesEdit
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.butCancel
-        Me.ClientSize = New System.Drawing.Size(364, 344)
+        Me.ClientSize = New System.Drawing.Size(514, 240)
         Me.ControlBox = False
         Me.Controls.Add(Me.butCancel)
         Me.Controls.Add(Me.butOK)
