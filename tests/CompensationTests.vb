@@ -49,6 +49,18 @@ Public Class CompensationTests
     End Sub
 
     <Fact>
+    Public Sub AUserCompensationThatCannotBeTakenOffShowsTheErrorAndAddsNoRow()
+        Dim main As frmMain = StartMain(Sub() melvavo.My.MySettings.Default.UDTC = "Salt;20;1;1;1;1;1;1;1;1;1")
+        main.radbutHighTCUser.Checked = True
+        Enter(main.txtHighTemp, "25")
+
+        Enter(main.txtHighRITC, "1.35")
+
+        Assert.Equal({"Error with Salt temperature compensation."}, Messages)
+        Assert.Empty(main.listviewHigh.Items)
+    End Sub
+
+    <Fact>
     Public Sub SugarIsOfferedOnTheHighAccuracyTabOnlyAt589_6()
         Dim main As frmMain = StartMain(Sub() melvavo.My.MySettings.Default.MelvizaSettingsA = "0;8;589.6;20.0")
         main.radbutHighTCSugar.Checked = True

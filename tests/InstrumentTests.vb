@@ -25,22 +25,26 @@ Public Class InstrumentTests
     End Sub
 
     <Fact>
-    Public Sub TheDispersionSetupOfAnInstrumentIsStoredAndShown()
+    Public Sub TheDispersionSetupOfEachInstrumentIsStoredAndShown()
         Dim main As frmMain = StartMain(Sub() melvavo.My.MySettings.Default.OperationMode = "2")
-        Dim title As String = Nothing
-        OnDialog(Of frmMelviza)(Sub(d)
-                                    title = d.Text
-                                    d.comboMelt.Text = "7"
-                                    d.comboWave.Text = "656.3"
-                                    d.butOK.PerformClick()
-                                End Sub)
+        Dim titles As New List(Of String)
+        For Each wave As String In {"486.1", "546.1", "656.3"}
+            Dim chosen As String = wave
+            OnDialog(Of frmMelviza)(Sub(d)
+                                        titles.Add(d.Text)
+                                        d.comboMelt.Text = "7"
+                                        d.comboWave.Text = chosen
+                                        d.butOK.PerformClick()
+                                    End Sub)
+        Next
 
+        Run(Sub() main.butDispAlterA.PerformClick())
         Run(Sub() main.butDispAlterB.PerformClick())
+        Run(Sub() main.butDispAlterC.PerformClick())
 
-        Assert.Equal("Melviza (2) Setup", title)
-        Assert.Equal("Type: 60/ED,  Melt: 7,  Wavelength: 656.3nm,  Temp: 20.0°C", main.labDispMelvizaBSettings.Text)
-        Assert.Equal("Type: 60/ED,  Melt: 8,  Wavelength: 589.3nm,  Temp: 20.0°C", main.labDispMelvizaASettings.Text)
-        Assert.Equal("(D-1) / (C-D)", main.txtDispFormula.Text)
+        Assert.Equal({"Melviza (1) Setup", "Melviza (2) Setup", "Melviza (3) Setup"}, titles)
+        Assert.Equal("Type: 60/ED,  Melt: 7,  Wavelength: 546.1nm,  Temp: 20.0°C", main.labDispMelvizaBSettings.Text)
+        Assert.Equal("(F-1) / (e-C)", main.txtDispFormula.Text)
     End Sub
 
     <Fact>
@@ -79,12 +83,18 @@ Public Class InstrumentTests
         Run(Sub() main.butHighReference.PerformClick())
         main.tabcontrolMain.SelectedIndex = OperationModes.Dispersion
         OnDialog(show)
+        Run(Sub() main.butDispRefA.PerformClick())
+        OnDialog(show)
+        Run(Sub() main.butDispRefB.PerformClick())
+        OnDialog(show)
         Run(Sub() main.butDispRefC.PerformClick())
         main.tabcontrolMain.SelectedIndex = OperationModes.HighAccuracy
         OnDialog(show)
         Run(Sub() main.butHighReference.PerformClick())
 
         Assert.Equal({"Melviza Refractometer|20.0|589.3|= 1.45840 to read 17.817",
+                      "Melviza Refractometer (1)|20.0|589.3|= 1.45840 to read 17.817",
+                      "Melviza Refractometer (2)|20.0|589.3|= 1.45840 to read 17.817",
                       "Melviza Refractometer (3)|30.0|643.8|= 1.45683 to read 18.446",
                       "Melviza Refractometer|20.0|589.3|= 1.45840 to read 17.817"}, shown)
     End Sub

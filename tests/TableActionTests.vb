@@ -54,12 +54,19 @@ Public Class TableActionTests
         main.tabcontrolMain.SelectedIndex = OperationModes.Dispersion
 
         Dim printed As String = PrintedText(Sub() main.butDispPrint.PerformClick())
+        main.tabcontrolMain.SelectedIndex = OperationModes.HighAccuracy
+        Dim printedHigh As String = PrintedText(Sub() main.butHighPrint.PerformClick())
 
         Assert.Contains("DISPERSION CALCULATOR", printed)
         Assert.Contains("MELVIZA (3) SETTINGS", printed)
         Assert.Contains("Full dispersion", printed)
         Assert.Contains("(D-1) / (D-D)", printed)
         Assert.Contains("5.33437", printed)
+        Assert.Contains("HIGH ACCURACY SCALE CONVERTER", printedHigh)
+        Assert.Contains("589.3nm Sodium D", printedHigh)
+        Assert.Contains("No temperature compensation", printedHigh)
+        Assert.Contains("1.47825", printedHigh)
+        Assert.DoesNotContain("5.33437", printedHigh)
     End Sub
 
 End Class

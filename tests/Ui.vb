@@ -126,7 +126,7 @@ Module Ui
     ''' the PDF file that it writes.
     ''' </summary>
     Public Function PrintedText(ByVal print As Action) As String
-        Dim folder As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim folder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         IO.Directory.CreateDirectory(folder)
         Dim before As String() = IO.Directory.GetFiles(folder, "*.pdf")
         Run(print)
