@@ -813,7 +813,7 @@ Partial Class frmMain
     Me.labDispRIC.Name = "labDispRIC"
     Me.labDispRIC.Size = New System.Drawing.Size(42, 13)
     Me.labDispRIC.TabIndex = 86
-    Me.labDispRIC.Text = "RI (2)"
+    Me.labDispRIC.Text = "RI (3)"
     Me.labDispRIC.TextAlign = System.Drawing.ContentAlignment.TopCenter
     '
     'labDispRIB
