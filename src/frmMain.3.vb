@@ -241,13 +241,13 @@ Partial Public Class frmMain
                 'only high accuracy mode displays these settings, direct mode uses default values only
                 graph.DrawString("Melviza Type:", PrintFontText, Red, LeftMargin, lineoffset)
                 ' MelvizaType must be 0 to 2 and DispMode 0 or 1, or these array lookups throw.
-                graph.DrawString(MelvizaTypeArray(MelvizaType(1)), PrintFontText, Red, col3Start, lineoffset)
+                graph.DrawString(MelvizaTypeArray(MelvizaType(0)), PrintFontText, Red, col3Start, lineoffset)
                 graph.DrawString("Melt Code:", PrintFontText, Red, col4Start, lineoffset)
-                graph.DrawString(MeltChr(1), PrintFontText, Red, col5Start, lineoffset)
+                graph.DrawString(MeltChr(0), PrintFontText, Red, col5Start, lineoffset)
                 lineoffset += PrintFontText.GetHeight(graph)
 
                 graph.DrawString("Temperature:", PrintFontText, Red, LeftMargin, lineoffset)
-                graph.DrawString(MelvizaTemp(1).ToString("0.0") & "°C", PrintFontText, Red, col3Start, lineoffset)
+                graph.DrawString(MelvizaTemp(0).ToString("0.0") & "°C", PrintFontText, Red, col3Start, lineoffset)
                 graph.DrawString("Wavelength:", PrintFontText, Red, col4Start, lineoffset)
                 graph.DrawString(returnWaveLenDesc(WaveLen(0)), PrintFontText, Red, col5Start, lineoffset)
                 lineoffset += PrintFontText.GetHeight(graph)

@@ -54,6 +54,15 @@ Public Class TableActionTests
         main.tabcontrolMain.SelectedIndex = OperationModes.Dispersion
 
         Dim printed As String = PrintedText(Sub() main.butDispPrint.PerformClick())
+        ' Instrument 2 differs from the high tab's instrument 1 in type, melt code and temperature.
+        OnDialog(Of frmMelviza)(Sub(d)
+                                    d.comboType.SelectedIndex = 1
+                                    d.comboMelt.Text = "3"
+                                    d.comboWave.Text = "589.3"
+                                    d.comboTemp.Text = "30.0"
+                                    d.butOK.PerformClick()
+                                End Sub)
+        Run(Sub() main.butDispAlterB.PerformClick())
         main.tabcontrolMain.SelectedIndex = OperationModes.HighAccuracy
         Dim printedHigh As String = PrintedText(Sub() main.butHighPrint.PerformClick())
 
@@ -63,6 +72,7 @@ Public Class TableActionTests
         Assert.Contains("(D-1) / (D-D)", printed)
         Assert.Contains("5.33437", printed)
         Assert.Contains("HIGH ACCURACY SCALE CONVERTER", printedHigh)
+        Assert.Contains("Melviza Type: 60/ED Melt Code: 8 Temperature: 20.0°C", String.Join(" ", printedHigh.Split({" "c, vbLf(0)}, StringSplitOptions.RemoveEmptyEntries)))
         Assert.Contains("589.3nm Sodium D", printedHigh)
         Assert.Contains("No temperature compensation", printedHigh)
         Assert.Contains("1.47825", printedHigh)
