@@ -62,6 +62,8 @@ Partial Public Class frmMain
         ' which raises no change event. The arguments are Nothing, so the handler must not use
         ' sender.
         tabcontrolMain_SelectedIndexChanged(Nothing, Nothing)
+        ' Likewise Selected, so that a start on the direct tab puts 589.6 in force.
+        tabcontrolMain_Selected(tabcontrolMain, Nothing)
 
         ' update display mode options
         If Publics.DispMode = 0 Then
@@ -172,7 +174,8 @@ Partial Public Class frmMain
             ' The format must match the parser in ReadSettings: type;melt;wavelength;temperature,
             ' written with uknumformat. Wavelength and temperature are kept to one decimal, so
             ' 589.63 is stored as "589.6". A ";" inside MeltChr would shift every later field.
-            strdata = Publics.MelvizaType(i).ToString & ";" & Publics.MeltChr(i) & ";" & Publics.WaveLen(i).ToString("0.0", Publics.uknumformat) & ";" & Publics.MelvizaTemp(i).ToString("0.0", Publics.uknumformat)
+            ' Instrument 1's own wavelength is written, not the direct tab's 589.6.
+            strdata = Publics.MelvizaType(i).ToString & ";" & Publics.MeltChr(i) & ";" & If(i = 0 And WavelenStore <> 0, WavelenStore, Publics.WaveLen(i)).ToString("0.0", Publics.uknumformat) & ";" & Publics.MelvizaTemp(i).ToString("0.0", Publics.uknumformat)
             If i = 0 Then
                 My.Settings.MelvizaSettingsA = strdata
             ElseIf i = 1 Then
@@ -191,23 +194,25 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>Instrument 1's own wavelength while the direct tab is shown, else 0.</summary>
+    Private WavelenStore As Single
+
     Private Sub tabcontrolMain_Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles tabcontrolMain.Selected
 
         ' When the tabs between Direct & High abbes are selected, change operation mode.
 
         Dim tc As Windows.Forms.TabControl = DirectCast(sender, Windows.Forms.TabControl)
-        ' Initialised once from WaveLen(0) on the first tab change and kept between calls. On the
-        ' direct tab the current wavelength is saved before being overwritten with 589.6. Leaving
-        ' that tab restores it, so the order of these two lines must stay.
-        Static WavelenStore As Single = Publics.WaveLen(0)
 
         ' workaround to set wavelength when standing on the high tab.
+        ' On the direct tab the instrument's wavelength is kept in WavelenStore and 589.6 is used in
+        ' its place, so the order of these two lines must stay. Only leaving that tab restores it.
         Publics.OperationMode = tc.SelectedIndex
         If Publics.OperationMode = 0 Then
-            WavelenStore = Publics.WaveLen(0)
+            If WavelenStore = 0 Then WavelenStore = Publics.WaveLen(0)
             Publics.WaveLen(0) = 589.6
-        Else
+        ElseIf WavelenStore <> 0 Then
             Publics.WaveLen(0) = WavelenStore
+            WavelenStore = 0
         End If
 
         For i As Integer = 0 To 2

@@ -13,7 +13,11 @@ Public Class InstrumentTests
                                     d.butOK.PerformClick()
                                 End Sub)
 
+        main.tabcontrolMain.SelectedIndex = OperationModes.DirectReading
+        main.tabcontrolMain.SelectedIndex = OperationModes.HighAccuracy
         Run(Sub() main.butHighMelvizaAlter.PerformClick())
+        ' The wavelength set stays on a change between tabs other than the direct tab.
+        main.tabcontrolMain.SelectedIndex = OperationModes.Dispersion
 
         Assert.Equal("Melviza Setup", title)
         Assert.Equal("Type: 60/HR,  Melt: X,  Wavelength: 546.1nm,  Temp: 25.0°C", main.labHighMelvizaSettings.Text)
