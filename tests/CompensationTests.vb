@@ -31,6 +31,14 @@ Public Class CompensationTests
         main.radbutDirectTCNone.Checked = True
         Assert.Empty(main.listviewDirect.Items)
         Assert.Equal("Readings at 25.0°C", main.labDirectTC.Text)
+
+        ' Away from 589.6 nm the high tab shows the user compensation in force, and None can be
+        ' chosen there.
+        main.radbutDirectTCUser.Checked = True
+        main.tabcontrolMain.SelectedIndex = OperationModes.HighAccuracy
+        Assert.True(main.radbutHighTCUser.Checked)
+        main.radbutHighTCNone.Checked = True
+        Assert.Equal(0, Publics.MelvizaTempComp)
     End Sub
 
     <Fact>
