@@ -72,7 +72,7 @@ Public Class TableActionTests
         Assert.Contains("(D-1) / (D-D)", printed)
         Assert.Contains("5.33437", printed)
         Assert.Contains("HIGH ACCURACY SCALE CONVERTER", printedHigh)
-        Assert.Contains("Melviza Type: 60/ED Melt Code: 8 Temperature: 20.0°C", String.Join(" ", printedHigh.Split({" "c, vbLf(0)}, StringSplitOptions.RemoveEmptyEntries)))
+        Assert.Contains("Melviza Type: 60/ED Melt Code: 8 Temperature: 20.0°C", printedHigh.Replace(vbLf, " "))
         Assert.Contains("589.3nm Sodium D", printedHigh)
         Assert.Contains("No temperature compensation", printedHigh)
         Assert.Contains("1.47825", printedHigh)
