@@ -39,6 +39,15 @@ Public Class CompensationTests
         Assert.True(main.radbutHighTCUser.Checked)
         main.radbutHighTCNone.Checked = True
         Assert.Equal(0, Publics.MelvizaTempComp)
+
+        ' Sugar chosen on the direct tab falls back to None there too, where None is checked.
+        main.tabcontrolMain.SelectedIndex = OperationModes.DirectReading
+        main.radbutDirectTCSugar.Checked = True
+        main.tabcontrolMain.SelectedIndex = OperationModes.HighAccuracy
+        Assert.Equal(0, Publics.MelvizaTempComp)
+        Assert.StartsWith("Readings at ", main.labHighTC.Text)
+        main.tabcontrolMain.SelectedIndex = OperationModes.DirectReading
+        Assert.True(main.radbutDirectTCNone.Checked)
     End Sub
 
     <Fact>
