@@ -99,8 +99,12 @@ Module Ui
                 Dim action As Action(Of Form) = dialogActions.Dequeue()
                 dialog.BeginInvoke(New Action(Sub()
                                                   dialog.DialogResult = DialogResult.None
-                                                  action(dialog)
-                                                  If dialog.Visible And dialog.DialogResult = DialogResult.None Then Finish(dialog, DialogResult.Cancel)
+                                                  ' A dialog whose action failed is closed too, so that the test goes on to fail.
+                                                  Try
+                                                      action(dialog)
+                                                  Finally
+                                                      If dialog.Visible And dialog.DialogResult = DialogResult.None Then Finish(dialog, DialogResult.Cancel)
+                                                  End Try
                                               End Sub))
             Else
                 dialog.BeginInvoke(New Action(Sub() Finish(dialog, DialogResult.Cancel)))
