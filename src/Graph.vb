@@ -62,6 +62,10 @@ Module graph
         Next
         StringSize = MyGraphics.MeasureString("RI", FontTitle)
         MyGraphics.DrawString("RI", FontTitle, ForeColourBrush, ((OutputForm.Width - StringSize.Width) / 2), Gt + Gh + 25 - StringSize.Height / 2)
+        PenFore.Dispose()
+        ForeColourBrush.Dispose()
+        FontTitle.Dispose()
+        MyGraphics.Dispose()
     End Sub
 
     Public Sub GraphPoint(ByRef c As Short, ByRef OutputForm As PictureBox)
@@ -125,6 +129,9 @@ Module graph
                 MyGraphics.DrawLines(Pen1, PointArray)
             End If
         Next
+        Pen1.Dispose()
+        Pen2.Dispose()
+        MyGraphics.Dispose()
     End Sub
 
     Public Sub LoadUpGraph()
@@ -151,13 +158,13 @@ Module graph
             Xexp = 0
             Do
                 ' Finds Xexp with 10^(Xexp-1) < d <= 10^Xexp. For example, d = 0.03 gives Xexp =
-                ' -1 and a step of 0.01.
+                ' -1 and a step of 0.01. A zero range stops at Xexp = -1, one step of 0.01.
                 If d > 10 ^ Xexp Then
                     Xexp = Xexp + 1
                 ElseIf d < 10 ^ Xexp Then
                     Xexp = Xexp - 1
                 End If
-            Loop Until (d > 10 ^ (Xexp - 1)) And (d <= 10 ^ (Xexp))
+            Loop Until d = 0 Or ((d > 10 ^ (Xexp - 1)) And (d <= 10 ^ (Xexp)))
             ' Floors the minimum to a step and sets the maximum one step above the floored largest
             ' value. With 1.333 to 1.362 and a step of 0.01, this gives 1.33 to 1.37 and 4 ticks.
             Xmin = Int(Xsmallest / 10 ^ (Xexp - 1)) * 10 ^ (Xexp - 1)
@@ -179,7 +186,7 @@ Module graph
                 ElseIf t < 10 ^ Yexp Then
                     Yexp = Yexp - 1
                 End If
-            Loop Until (t > 10 ^ (Yexp - 1)) And (t <= 10 ^ (Yexp))
+            Loop Until t = 0 Or ((t > 10 ^ (Yexp - 1)) And (t <= 10 ^ (Yexp)))
             Ymin = Int(Ysmallest / 10 ^ (Yexp - 1)) * 10 ^ (Yexp - 1)
             Ymax = (Int(Ybiggest / 10 ^ (Yexp - 1)) + 1) * 10 ^ (Yexp - 1)
             Yticks = (Ymax - Ymin) / (10 ^ (Yexp - 1))
