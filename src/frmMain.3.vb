@@ -369,7 +369,9 @@ Partial Public Class frmMain
         End If
 
         'Draw signature line and version number
-        graph.DrawLine(New Pen(Drawing.Color.Black), CInt(LeftMargin), CInt((PageHeight - TopMargin) - 12), CInt((PageWidth - LeftMargin)), CInt((PageHeight - TopMargin) - 12))
+        Using SignaturePen As New Pen(Drawing.Color.Black)
+            graph.DrawLine(SignaturePen, CInt(LeftMargin), CInt((PageHeight - TopMargin) - 12), CInt((PageWidth - LeftMargin)), CInt((PageHeight - TopMargin) - 12))
+        End Using
         'create and position companylogo
         graph.DrawImage(My.Resources.bm_defaultheaderlogo, CInt(LeftMargin), CInt((PageHeight - TopMargin) - 10), 45, 15)
 
@@ -383,6 +385,10 @@ Partial Public Class frmMain
         tempstr = "Code: " & My.Application.Info.ProductName & " Version " & My.Application.Info.Version.Major.ToString("0") & Chr(65 + My.Application.Info.Version.Revision)
         SizeOfString = graph.MeasureString(tempstr, PrintFormula)
         graph.DrawString(tempstr, PrintFormula, Red, PageWidth - LeftMargin - SizeOfString.Width, (PageHeight - TopMargin) + PrintFormula.GetHeight(graph) - 10)
+        PrintFontHeader.Dispose()
+        PrintFontText.Dispose()
+        PrintFormula.Dispose()
+        Red.Dispose()
     End Sub
 
     Private Sub butsUDTC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDirectUDTC.Click, butHighUDTC.Click
