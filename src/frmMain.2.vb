@@ -15,15 +15,16 @@ Partial Public Class frmMain
         ' 4 for the user scale. Any other box gives 5, which matches no branch below.
         i = returnTxtHighIndex(txtObject)
         If e.KeyChar = Chr(13) Then
+            Error1 = False
             Try
-                ' If the text does not parse, the error is swallowed and InputVal keeps its
-                ' default of 0. That zero is then range-checked and converted like a typed value.
+                ' Text that does not parse, such as a sign alone, is refused like a value out of
+                ' range.
                 InputVal = CType(txtObject.Text, Double)
             Catch ex As Exception
+                Error1 = True
             End Try
 
             '.............Check if value within range
-            Error1 = False
             If i = 0 Then
                 If InputVal < 5 Or InputVal > 80 Then Error1 = True
             ElseIf i = 1 Then

@@ -264,16 +264,16 @@ Partial Public Class frmMain
         If e.KeyChar = vbCr Then
 
             ' attempt to read in textbox
+            outofrange = False
             Try
-                ' If parsing fails, textvalue keeps its initial 0 and still goes through the range
-                ' checks below.
+                ' Text that does not parse is refused like a value out of range.
                 textvalue = CDbl(directtxtobject.Text)
             Catch ex As Exception
+                outofrange = True
                 Exit Try
             End Try
 
             ' capture data bounds
-            outofrange = False
             If indexval = 0 Then
                 ' temp
                 If textvalue < 5.0 Or textvalue > 80.0 Then

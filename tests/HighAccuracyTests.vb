@@ -43,8 +43,10 @@ Public Class HighAccuracyTests
         Enter(main.txtHighMelviza, "61")
         Enter(main.txtHighTemp, "4")
         Enter(main.txtHighRITC, "1.75")
+        ' A sign alone is no number.
+        Enter(main.txtHighBrix, "-")
 
-        Assert.Equal(Enumerable.Repeat("The value entered is outside this scale's limits.", 3), Messages)
+        Assert.Equal(Enumerable.Repeat("The value entered is outside this scale's limits.", 4), Messages)
         Assert.Empty(main.listviewHigh.Items)
     End Sub
 
