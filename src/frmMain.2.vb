@@ -456,6 +456,12 @@ Partial Public Class frmMain
                 DisplayMelvizaSet(I)
             Next
             UpdateTextDispFormula()
+            ' Instrument A is the high tab's instrument too, so its rows go and its compensation
+            ' options follow the new wavelength.
+            If AlterMelviza = 0 Then
+                listviewHigh.Items.Clear()
+                UpdateTempComp()
+            End If
             txtDispMelvizaA.Focus()
         End If
     End Sub

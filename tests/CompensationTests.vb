@@ -92,6 +92,23 @@ Public Class CompensationTests
         Assert.False(main.radbutHighTCSugar.Enabled)
         Assert.True(main.radbutHighTCNone.Checked)
         Assert.Equal(0, Publics.MelvizaTempComp)
+
+        ' Instrument 1 changed on the dispersion tab does the same, and clears the high tab's rows.
+        OnDialog(Of frmMelviza)(Sub(d)
+                                    d.comboWave.Text = "589.6"
+                                    d.butOK.PerformClick()
+                                End Sub)
+        Run(Sub() main.butHighMelvizaAlter.PerformClick())
+        main.radbutHighTCSugar.Checked = True
+        Enter(main.txtHighMelviza, "20")
+        main.tabcontrolMain.SelectedIndex = OperationModes.Dispersion
+        OnDialog(Of frmMelviza)(Sub(d)
+                                    d.comboWave.Text = "546.1"
+                                    d.butOK.PerformClick()
+                                End Sub)
+        Run(Sub() main.butDispAlterA.PerformClick())
+        Assert.Empty(main.listviewHigh.Items)
+        Assert.Equal(0, Publics.MelvizaTempComp)
     End Sub
 
     <Fact>
