@@ -52,8 +52,9 @@ Module maths
                 j = 0
             Else
 
-                ' Math.Round uses ties to even. Temp 12.5 and Temp 17.5 both give row 2.
-                j = Math.Round(((Temp - 5.0) / 5.0))
+                ' Row j is for 5 + 5j degrees. Temp / 5 is rounded with ties to even, as for
+                ' IntTemp below, so both pick the same row: Temp 12.5 gives row 1, 17.5 row 3.
+                j = Math.Round(Temp / 5.0) - 1
 
             End If
 

@@ -63,6 +63,11 @@ Public Class CompensationTests
         Dim row As ListViewItem = main.listviewDirect.Items(0)
         Assert.Equal("1.42006", row.SubItems(3).Text.Trim())
         Assert.Equal("1.42163", row.SubItems(1).Text.Trim())
+
+        ' Half way between the 10 and 15 °C rows of the table.
+        Enter(main.txtDirectTemp, "12.5")
+        Enter(main.txtDirectRI, "1.333")
+        Assert.Equal("1.33239", TCColumn(main))
     End Sub
 
     <Fact>
