@@ -22,6 +22,9 @@ Public Class frmUDTC
     End Sub
 
     Private Sub butOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOK.Click
+        ' The values are kept only once every box is read, so a refused dialog changes nothing.
+        Dim CompensateTo As Double
+        Dim Table(8) As Double
 
         ' Pasted text does not raise KeyPress, so commas and semicolons are checked again here.
         If txtName.Text.Contains(",") Or txtName.Text.Contains(";") Then
@@ -30,15 +33,11 @@ Public Class frmUDTC
             txtName.SelectAll()
             Exit Sub
 
-        Else
-
-            UDTCName = txtName.Text
-
         End If
 
         Try
 
-            UDTCTemp = CDbl(txtCompensateTo.Text)
+            CompensateTo = CDbl(txtCompensateTo.Text)
 
         Catch ex As Exception
 
@@ -69,9 +68,7 @@ Public Class frmUDTC
 
             Try
 
-                ' Each value is stored as soon as it parses, so if a later box fails, the name,
-                ' temperature and earlier entries are already kept.
-                UDTCTable(i) = CDbl(control.Text)
+                Table(i) = CDbl(control.Text)
 
             Catch ex As Exception
 
@@ -80,6 +77,12 @@ Public Class frmUDTC
                 Exit Sub
             End Try
 
+        Next
+
+        UDTCName = txtName.Text
+        UDTCTemp = CompensateTo
+        For i As Integer = 0 To 8
+            UDTCTable(i) = Table(i)
         Next
 
         ' Setting DialogResult closes the dialog; every failed check exits first, leaving it open.

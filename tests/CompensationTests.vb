@@ -150,6 +150,7 @@ Public Class CompensationTests
                                  d.butOK.PerformClick()
                                  stayedOpen.Add(d.DialogResult = DialogResult.None)
                                  d.txtName.Text = "Salt"
+                                 d.txt10.Text = "0.0001"
                                  d.txt30.Text = "x"
                                  d.butOK.PerformClick()
                                  stayedOpen.Add(d.DialogResult = DialogResult.None)
@@ -161,7 +162,8 @@ Public Class CompensationTests
         Assert.True(swallowed)
         Assert.Equal({True, True}, stayedOpen)
         Assert.Same(melvavo.My.MyProject.Forms.frmUDTC.txt30, focused)
-        Assert.Equal(0, Publics.UDTCTable(3))
+        ' Nothing of a refused dialog is kept.
+        Assert.Equal({"User Defined", "0", "0"}, {Publics.UDTCName, CStr(Publics.UDTCTable(1)), CStr(Publics.UDTCTable(3))})
     End Sub
 
 End Class
