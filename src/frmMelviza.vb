@@ -69,7 +69,7 @@ Public Class frmMelviza
                 Limits = 1
 
                 'THIS IS TO DEAL WITH TWO LIMITS FOR WAVELENGTH PER MELT CODE
-                If i < 11 Then
+                If i < 12 Then
                     If comboMelt.Text = MeltChrs(i + 1) Then
                         labWavelimits.Text = labWavelimits.Text & " and" & Str(MeltMin(i + 1)) & " to" & Str(MeltMax(i + 1))
                         StrLab = True

@@ -72,10 +72,26 @@ Public Class InstrumentTests
                                 End Sub)
 
         Run(Sub() main.butHighMelvizaAlter.PerformClick())
-
-        Assert.Equal({"589.6   Sodium D1", "Limits 400 to 710", "Limits 400 to 500 and 540 to 710"}, shown)
-        Assert.Equal({"The wavelength value is outside the limits.", "The wavelength value is outside the limits.", "The temperature value is outside to range of 0 to 100°C."}, Messages)
         Assert.Equal("Type: 60/ED,  Melt: 3,  Wavelength: 600.0nm,  Temp: 100.0°C", main.labHighMelvizaSettings.Text)
+
+        ' A melt code whose two ranges are the last two entries of the table.
+        Publics.MeltMax(11) = 500
+        Publics.MeltChrs(12) = "Y"
+        Publics.MeltMin(12) = 540
+        Publics.MeltMax(12) = 710
+        OnDialog(Of frmMelviza)(Sub(d)
+                                    d.comboType.SelectedIndex = 2
+                                    d.comboMelt.Text = "Y"
+                                    shown.Add(d.labWavelimits.Text)
+                                    d.comboWave.Text = "600"
+                                    d.butOK.PerformClick()
+                                End Sub)
+        Run(Sub() main.butHighMelvizaAlter.PerformClick())
+        Publics.MeltChrs(12) = Nothing
+
+        Assert.Equal({"589.6   Sodium D1", "Limits 400 to 710", "Limits 400 to 500 and 540 to 710", "Limits 400 to 500 and 540 to 710"}, shown)
+        Assert.Equal({"The wavelength value is outside the limits.", "The wavelength value is outside the limits.", "The temperature value is outside to range of 0 to 100°C."}, Messages)
+        Assert.Equal("Type: 60/HR,  Melt: Y,  Wavelength: 600.0nm,  Temp: 100.0°C", main.labHighMelvizaSettings.Text)
     End Sub
 
     <Fact>
