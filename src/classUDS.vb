@@ -39,9 +39,7 @@ Public Class classUDS
 
 
         Public Sub copycontents(ByRef source As datapoint)
-            ' The parent comes from the source, so the copy keeps using the source scale's offset
-            ' even when it was constructed with another parent.
-            _parent = source._parent
+            ' The copy keeps the parent it was constructed with, so it belongs to its own scale.
             _ri = source._ri
             _brix = source._brix
             _actual = source._actual
@@ -95,13 +93,13 @@ Public Class classUDS
             , const2 As Double = -1869.377, const3 As Double = 5304.424 _
             , const4 As Double = -10657.32, const5 As Double = 11682.61, calculatedritobrix As Double
             calculatedritobrix = const0
-            ' This is a fixed reference curve in powers of (ri + offset), independent of the
-            ' fitted constants.
-            calculatedritobrix = calculatedritobrix + (const1 * (rivalue + _parent.offset))
-            calculatedritobrix = calculatedritobrix + (const2 * ((rivalue + _parent.offset) ^ 2))
-            calculatedritobrix = calculatedritobrix + (const3 * ((rivalue + _parent.offset) ^ 3))
-            calculatedritobrix = calculatedritobrix + (const4 * ((rivalue + _parent.offset) ^ 4))
-            calculatedritobrix = calculatedritobrix + (const5 * ((rivalue + _parent.offset) ^ 5))
+            ' This is a fixed reference curve in powers of (ri - 1.33), independent of the
+            ' fitted constants and of the scale's offset.
+            calculatedritobrix = calculatedritobrix + (const1 * (rivalue - 1.33))
+            calculatedritobrix = calculatedritobrix + (const2 * ((rivalue - 1.33) ^ 2))
+            calculatedritobrix = calculatedritobrix + (const3 * ((rivalue - 1.33) ^ 3))
+            calculatedritobrix = calculatedritobrix + (const4 * ((rivalue - 1.33) ^ 4))
+            calculatedritobrix = calculatedritobrix + (const5 * ((rivalue - 1.33) ^ 5))
             ritobrix = calculatedritobrix
             Return ritobrix
         End Function
@@ -217,8 +215,8 @@ Public Class classUDS
         Dim data(1, sourcedata.Count) As Double
         If sourcedata.Count > 1 Then
             For i = 1 To sourcedata.Count
-                ' The fit uses x = ri - 1.33, while ritocalc evaluates at ri + offset. The
-                ' constants reproduce the fit only while offset is -1.33.
+                ' The fit uses x = ri - 1.33, as ritocalc, the added scale and the constants
+                ' file do, whatever the offset read from a file.
                 data(0, i) = sourcedata(i - 1).ri - 1.33
                 data(1, i) = sourcedata(i - 1).actual
             Next
@@ -263,11 +261,11 @@ Public Class classUDS
         Dim calculated As Double
         If constantsavailable() Then
             calculated = constants(0)
-            calculated = calculated + (constants(1) * (rivalue + offset))
-            calculated = calculated + (constants(2) * ((rivalue + offset) ^ 2))
-            calculated = calculated + (constants(3) * ((rivalue + offset) ^ 3))
-            calculated = calculated + (constants(4) * ((rivalue + offset) ^ 4))
-            calculated = calculated + (constants(5) * ((rivalue + offset) ^ 5))
+            calculated = calculated + (constants(1) * (rivalue - 1.33))
+            calculated = calculated + (constants(2) * ((rivalue - 1.33) ^ 2))
+            calculated = calculated + (constants(3) * ((rivalue - 1.33) ^ 3))
+            calculated = calculated + (constants(4) * ((rivalue - 1.33) ^ 4))
+            calculated = calculated + (constants(5) * ((rivalue - 1.33) ^ 5))
             Return calculated
         End If
         ' Without at least two points the result is 0, not a fitted value.
@@ -386,7 +384,7 @@ Public Class classUDS
                 combF = 0
                 'now calculate the coefficients
                 B = CellF(1) / colB(1)
-                C = (CellF(3) - (B * colB(3))) / colC(3)
+                If terms > 1 Then C = (CellF(3) - (B * colB(3))) / colC(3)
                 If terms > 2 Then D = (CellF(6) - (C * colC(6)) - (B * colB(6))) / colD(6)
                 If terms > 3 Then E = (CellF(10) - (D * colD(10)) - (C * colC(10)) - (B * colB(10))) / colE(10)
                 If terms > 4 Then F = (CellF(15) - (E * colE(15)) - (D * colD(15)) - (C * colC(15)) - (B * colB(15))) / colF(15)

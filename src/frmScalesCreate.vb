@@ -219,7 +219,10 @@ Public Class frmScalesCreate
         ' The row index equals the sourcedata index because UpdateSourceListView rebuilds the rows
         ' in list order.
         Dim point As Integer = listviewSource.SelectedItems(0).Index
-        frmScalesCreatePoint.datapoint = uds.sourcedata(point)
+        ' The dialog edits a copy, so a refused or cancelled alteration leaves the point as it was.
+        Dim dp As New classUDS.datapoint(uds)
+        dp.copycontents(uds.sourcedata(point))
+        frmScalesCreatePoint.datapoint = dp
         frmScalesCreatePoint.frmMode = frmScalesCreatePoint.frmModes.alterpoint
 
         If frmScalesCreatePoint.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -234,6 +237,7 @@ Public Class frmScalesCreate
                 End If
             Next
 
+            uds.sourcedata(point) = dp
             uds.sourcedata.Sort(Function(x, y) x.ri.CompareTo(y.ri))
             uds.calculate_constants_and_data()
             UpdateControls()
@@ -351,10 +355,11 @@ Public Class frmScalesCreate
             Dim tempuds As New classUDS
             Dim dp As classUDS.datapoint
 
-            ' Skips the header lines that begin with "[".
+            ' Skips the header lines that begin with "[". A blank line ends them, and an empty file
+            ' reads nothing.
             Do
                 line = sr.ReadLine
-            Loop Until sr.EndOfStream Or line.Substring(0, 1) <> "["
+            Loop Until sr.EndOfStream OrElse Not line.StartsWith("[")
 
             If Not sr.EndOfStream Then
                 Do
@@ -428,6 +433,15 @@ Public Class frmScalesCreate
         savedialog.FilterIndex = 1
 
         If (savedialog.ShowDialog = Windows.Forms.DialogResult.OK) Then
+            If savedialog.FilterIndex <> 1 And (txtName.Text.Length < 2) Then
+
+                ' The .usc Scale ID is the first two characters of the name, lowercased, so a
+                ' shorter name is refused before the file is opened.
+                MsgBox("Ensure that the scale name is at least 2 characters long.", MsgBoxStyle.Exclamation)
+                Exit Sub
+
+            End If
+
             Cursor = Cursors.WaitCursor
 
             Dim sw As New System.IO.StreamWriter(savedialog.FileName)
@@ -453,12 +467,6 @@ Public Class frmScalesCreate
                 For point = 0 To uds.sourcedata.Count - 1
                     sw.WriteLine(uds.sourcedata(point).ri.ToString(Publics.uknumformat) & "," & uds.sourcedata(point).actual.ToString(Publics.uknumformat))
                 Next
-
-            ElseIf (txtName.Text.Length < 2) Then
-
-                ' The .usc Scale ID is the first two characters of the name, lowercased, so a
-                ' shorter name is refused.
-                MsgBox("Ensure that the scale name is at least 2 characters long.", MsgBoxStyle.Exclamation)
 
             Else
 

@@ -88,7 +88,7 @@ Partial Class frmScalesCreatePoint
         'labActual
         '
         Me.labActual.AutoSize = True
-        Me.labActual.Location = New System.Drawing.Point(12, 36)
+        Me.labActual.Location = New System.Drawing.Point(12, 65)
         Me.labActual.Name = "labActual"
         Me.labActual.Size = New System.Drawing.Size(41, 13)
         Me.labActual.TabIndex = 16
@@ -97,7 +97,7 @@ Partial Class frmScalesCreatePoint
         'labRI
         '
         Me.labRI.AutoSize = True
-        Me.labRI.Location = New System.Drawing.Point(25, 10)
+        Me.labRI.Location = New System.Drawing.Point(25, 36)
         Me.labRI.Name = "labRI"
         Me.labRI.Size = New System.Drawing.Size(22, 13)
         Me.labRI.TabIndex = 15

@@ -41,6 +41,16 @@ Public Class ScaleCalculatorTests
                                                              End Sub)
                            d.butAlter.PerformClick()
                            seen.Add(Rows(d.listviewSource))
+                           ' An alteration to another point's RI is refused and changes nothing.
+                           d.listviewSource.Items(0).Selected = True
+                           OnDialog(Of frmScalesCreatePoint)(Sub(p)
+                                                                 seen.Add({p.labRI.Top - p.txtRI.Top, p.labActual.Top - p.txtActual.Top}.Select(Function(n) CStr(n - (p.labBrix.Top - p.txtBrix.Top))).ToArray())
+                                                                 p.radbutRI.Checked = True
+                                                                 p.txtRI.Text = "1.38"
+                                                                 p.butOK.PerformClick()
+                                                             End Sub)
+                           d.butAlter.PerformClick()
+                           d.listviewSource.Items(0).Selected = False
                            d.listviewSource.Items(1).Selected = True
                            OnDialog(Of frmScalesCreatePoint)(Sub(p) p.butOK.PerformClick())
                            d.butDelete.PerformClick()
@@ -50,9 +60,11 @@ Public Class ScaleCalculatorTests
         ' The line through two points; RI is held as a Single, hence the last digits.
         Assert.Equal({"A|2.49997E+00", "B|7.50001E+02"}, seen(0))
         Assert.Equal({"1.34000|4.82|10.00|10.14|-0.14", "1.36000|17.67|25.00|24.72|0.28", "1.38115|30.00|40.00|40.14|-0.14"}, seen(1))
-        Assert.Equal({"Invalid data point."}, Messages)
+        Assert.Equal({"Invalid data point.", "Invalid data point."}, Messages)
         Assert.Equal({"1.34000|4.82|10.00|10.00|0.00", "1.36000|17.67|25.00|25.00|0.00", "1.38000|29.36|40.00|40.00|0.00"}, seen(2))
-        Assert.Equal({"1.34000|4.82|10.00|10.00|0.00", "1.38000|29.36|40.00|40.00|0.00"}, seen(3))
+        ' The RI and Actual labels stand beside their boxes as the Brix label does.
+        Assert.Equal({"0", "0"}, seen(3))
+        Assert.Equal({"1.34000|4.82|10.00|10.00|0.00", "1.38000|29.36|40.00|40.00|0.00"}, seen(4))
     End Sub
 
     <Fact>
@@ -91,6 +103,11 @@ Public Class ScaleCalculatorTests
         IO.Directory.CreateDirectory(folder)
         Dim source As String = IO.Path.Combine(folder, "linear.uds")
         Dim constants As String = IO.Path.Combine(folder, "linear.usc")
+        ' One term, another offset with a blank line among the headers, and an empty file.
+        Dim others As String() = {IO.Path.Combine(folder, "mean.uds"), IO.Path.Combine(folder, "shifted.uds"), IO.Path.Combine(folder, "empty.uds")}
+        IO.File.WriteAllLines(others(0), {"[User Defined Scale Source]", "Title=Mean", "Terms=1", "No of points=2", "1.34,10", "1.36,25"})
+        IO.File.WriteAllLines(others(1), {"[User Defined Scale Source]", "", "[Scale Details]", "Title=Shifted", "Terms=2", "Offset=-1.3", "[Source Data]", "No of points=2", "1.34,10", "1.36,25"})
+        IO.File.WriteAllText(others(2), "")
         Dim seen As New List(Of String())
         ShowCalculator(Sub(d)
                            d.txtName.Text = "Linear"
@@ -106,17 +123,33 @@ Public Class ScaleCalculatorTests
                            d.butOpen.PerformClick()
                            seen.Add(Rows(d.listviewSource))
                            seen.Add({d.txtName.Text})
+                           For Each other As String In others
+                               ChooseFile(other)
+                               d.butOpen.PerformClick()
+                               seen.Add(Rows(d.listviewSource))
+                           Next
+                           ' The constants file needs a name of two characters; a refused save
+                           ' leaves the file as it was.
+                           d.txtName.Text = "L"
+                           ChooseFile(constants, 1)
+                           d.butSave.PerformClick()
                        End Sub)
 
         Assert.Equal({"[User Defined Scale Source]", "[Scale Details]", "Title=Linear", "Scale ID=--", "Terms=2", "Equation=1", "Offset=-1.33", "Dform=35", "[Source Data]", "No of points=2", "1.34,10", "1.36,25"}, IO.File.ReadAllLines(source))
+        ' Read after the refused save, which left the file as it was.
         Dim written As String() = IO.File.ReadAllLines(constants)
         Assert.Equal({"Title = Linear", "Scale ID = li", "Resolution D.P. = 2"}, written.Skip(2).Take(3))
         Assert.Equal({"Range = 10 to 25 UDS", "Minimum X = 0.01000", "Maximum X = 0.03000"}, written.Skip(8).Take(3))
         Assert.Equal({"Constant A = 2.49997E+00", "Constant B = 7.50001E+02", "Constant C = 0.00000E+00"}, written.Skip(14).Take(3))
-        Assert.Equal({"Are you sure you want to clear this scale?"}, Messages)
+        Assert.Equal("Are you sure you want to clear this scale?", Messages(0))
+        Assert.Contains("linear.usc"" already exists.", Messages(1))
+        Assert.Equal("Ensure that the scale name is at least 2 characters long.", Messages(2))
         Assert.Empty(seen(0))
         Assert.Equal({"1.34000|4.82|10.00|10.00|0.00", "1.36000|17.67|25.00|25.00|0.00"}, seen(1))
         Assert.Equal("Linear", seen(2)(0))
+        Assert.Equal({"1.34000|4.82|10.00|17.50|-7.50", "1.36000|17.67|25.00|17.50|7.50"}, seen(3))
+        Assert.Equal(seen(1), seen(4))
+        Assert.Equal(seen(4), seen(5))
         IO.Directory.Delete(folder, True)
     End Sub
 
