@@ -85,33 +85,28 @@ Public Class CompensationTests
     <Fact>
     Public Sub SugarIsOfferedOnTheHighAccuracyTabOnlyAt589_6()
         Dim main As frmMain = StartMain(Sub() melvavo.My.MySettings.Default.MelvizaSettingsA = "0;8;589.6;20.0")
+        Dim alterWavelength As Action(Of Button, String) = Sub(alter, wave)
+                                                              OnDialog(Of frmMelviza)(Sub(d)
+                                                                                          d.comboWave.Text = wave
+                                                                                          d.butOK.PerformClick()
+                                                                                      End Sub)
+                                                              Run(Sub() alter.PerformClick())
+                                                          End Sub
         main.radbutHighTCSugar.Checked = True
         Assert.True(main.radbutHighTCSugar.Enabled)
 
-        OnDialog(Of frmMelviza)(Sub(d)
-                                    d.comboWave.Text = "546.1"
-                                    d.butOK.PerformClick()
-                                End Sub)
-        Run(Sub() main.butHighMelvizaAlter.PerformClick())
+        alterWavelength(main.butHighMelvizaAlter, "546.1")
 
         Assert.False(main.radbutHighTCSugar.Enabled)
         Assert.True(main.radbutHighTCNone.Checked)
         Assert.Equal(0, Publics.MelvizaTempComp)
 
         ' Instrument 1 changed on the dispersion tab does the same, and clears the high tab's rows.
-        OnDialog(Of frmMelviza)(Sub(d)
-                                    d.comboWave.Text = "589.6"
-                                    d.butOK.PerformClick()
-                                End Sub)
-        Run(Sub() main.butHighMelvizaAlter.PerformClick())
+        alterWavelength(main.butHighMelvizaAlter, "589.6")
         main.radbutHighTCSugar.Checked = True
         Enter(main.txtHighMelviza, "20")
         main.tabcontrolMain.SelectedIndex = OperationModes.Dispersion
-        OnDialog(Of frmMelviza)(Sub(d)
-                                    d.comboWave.Text = "546.1"
-                                    d.butOK.PerformClick()
-                                End Sub)
-        Run(Sub() main.butDispAlterA.PerformClick())
+        alterWavelength(main.butDispAlterA, "546.1")
         Assert.Empty(main.listviewHigh.Items)
         Assert.Equal(0, Publics.MelvizaTempComp)
     End Sub
