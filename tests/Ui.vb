@@ -20,7 +20,10 @@ Module Ui
     ''' </summary>
     Public Function StartMain(Optional ByVal setUp As Action = Nothing) As frmMain
         CloseMain()
-        melvavo.My.MySettings.Default.Reset()
+        ' Reset alone keeps what an earlier run saved when no setting has been read yet under Mono.
+        For Each setting As Configuration.SettingsProperty In melvavo.My.MySettings.Default.Properties
+            melvavo.My.MySettings.Default(setting.Name) = CStr(setting.DefaultValue)
+        Next
         IO.File.Copy("ScaleTable.original.csv", "ScaleTable.csv", True)
         If setUp IsNot Nothing Then setUp()
         Return ShowMain()
