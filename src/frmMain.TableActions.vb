@@ -212,10 +212,10 @@ Partial Public Class frmMain
         End If
 
         'set header and the listview to print
-        If OperationMode = 0 Then
+        If OperationMode = OperationModes.DirectReading Then
             tempstr = "DIRECT READING SCALE CONVERTER"
             ListViewSelection = listviewDirect
-        ElseIf OperationMode = 1 Then
+        ElseIf OperationMode = OperationModes.HighAccuracy Then
             tempstr = "HIGH ACCURACY SCALE CONVERTER"
             ListViewSelection = listviewHigh
         Else
@@ -232,12 +232,12 @@ Partial Public Class frmMain
         lineoffset += PrintFormula.GetHeight(graph) * 2
 
 
-        If OperationMode = 0 Or OperationMode = 1 Then
+        If OperationMode = OperationModes.DirectReading Or OperationMode = OperationModes.HighAccuracy Then
             'Print direct or high accuracy mode settings
             graph.DrawString("MELVIZA SETTINGS", PrintFontText, Red, LeftMargin, lineoffset)
             lineoffset += PrintFontText.GetHeight(graph) * 2
 
-            If OperationMode = 1 Then
+            If OperationMode = OperationModes.HighAccuracy Then
                 'only high accuracy mode displays these settings, direct mode uses default values only
                 graph.DrawString("Melviza Type:", PrintFontText, Red, LeftMargin, lineoffset)
                 ' MelvizaType must be 0 to 2 and DispMode 0 or 1, or these array lookups throw.
@@ -265,7 +265,7 @@ Partial Public Class frmMain
             lineoffset += PrintFontText.GetHeight(graph) * 2
         End If
 
-        If OperationMode = 2 Then
+        If OperationMode = OperationModes.Dispersion Then
             'Print three sets of dispersion settings
             For i = 0 To 2
                 graph.DrawString("MELVIZA (" & (i + 1).ToString & ") SETTINGS", PrintFontText, Red, LeftMargin, lineoffset)
@@ -295,14 +295,14 @@ Partial Public Class frmMain
         End If
 
         'Print each listview column header
-        If OperationMode = 0 Then
+        If OperationMode = OperationModes.DirectReading Then
             'direct reading mode
             graph.DrawString("Temp", PrintFontText, Red, LeftMargin, lineoffset)
             graph.DrawString("RI", PrintFontText, Red, col2Start, lineoffset)
             graph.DrawString("Brix", PrintFontText, Red, col3Start, lineoffset)
             graph.DrawString("RI TC", PrintFontText, Red, col4Start, lineoffset)
             graph.DrawString(UDSName(UDSSelected), PrintFontText, Red, col5Start, lineoffset)
-        ElseIf OperationMode = 1 Then
+        ElseIf OperationMode = OperationModes.HighAccuracy Then
             'high accuracy mode
             graph.DrawString("Temp", PrintFontText, Red, LeftMargin, lineoffset)
             graph.DrawString("Melviza", PrintFontText, Red, col2Start, lineoffset)
@@ -322,7 +322,7 @@ Partial Public Class frmMain
         lineoffset += PrintFontText.GetHeight(graph)
 
         'Print header underline
-        If OperationMode = 0 Or OperationMode = 1 Then
+        If OperationMode = OperationModes.DirectReading Or OperationMode = OperationModes.HighAccuracy Then
             'direct reading mode and high accuracy mode
             graph.DrawString("_______", PrintFontText, Red, LeftMargin, lineoffset)
             graph.DrawString("_______", PrintFontText, Red, col2Start, lineoffset)

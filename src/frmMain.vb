@@ -207,7 +207,7 @@ Partial Public Class frmMain
         ' On the direct tab the instrument's wavelength is kept in WavelenStore and 589.6 is used in
         ' its place, so the order of these two lines must stay. Only leaving that tab restores it.
         Publics.OperationMode = tc.SelectedIndex
-        If Publics.OperationMode = 0 Then
+        If Publics.OperationMode = OperationModes.DirectReading Then
             If WavelenStore = 0 Then WavelenStore = Publics.WaveLen(0)
             Publics.WaveLen(0) = 589.6
         ElseIf WavelenStore <> 0 Then

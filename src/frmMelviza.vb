@@ -165,7 +165,7 @@ Public Class frmMelviza
             If WaveLen(AlterMelviza).ToString("0.000") <> Wave.ToString("0.000") Then StrChange = True
             If MelvizaTemp(AlterMelviza).ToString("0.00") <> Temp.ToString("0.00") Then
                 'This has been set to change temperature only when the program is online to the Melviza and the Melviza temperature input is enabled
-                If OperationMode = 1 Or OperationMode = 2 Then StrChange = True
+                If OperationMode = OperationModes.HighAccuracy Or OperationMode = OperationModes.Dispersion Then StrChange = True
             End If
 
             MelvizaType(AlterMelviza) = comboType.SelectedIndex
