@@ -325,7 +325,7 @@ Module maths
                 For n = 0 To 10
                     ' Exponents run 2, 0, -2 down to -18 with the wavelength in micrometres. The
                     ' square root then gives the index.
-                    N20(InstrIndex) += MeltTerms(MeltId(InstrIndex), n) * fLambda ^ CDbl(2 + n * -2)
+                    N20(InstrIndex) += MeltTerms(MeltId(InstrIndex), n) * fLambda ^ (2 + n * -2)
                 Next
                 N20(InstrIndex) = Math.Sqrt(N20(InstrIndex))
 
@@ -339,7 +339,7 @@ Module maths
 
                 N20(InstrIndex) = 0
                 For n = 0 To 10
-                    N20(InstrIndex) = N20(InstrIndex) + MeltTerms(MeltId(InstrIndex), n) * x ^ CDbl(n)
+                    N20(InstrIndex) = N20(InstrIndex) + MeltTerms(MeltId(InstrIndex), n) * x ^ n
                 Next
         End Select
 

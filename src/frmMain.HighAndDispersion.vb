@@ -680,7 +680,7 @@ Partial Public Class frmMain
         ' Sugar compensation is only offered when instrument 0 is at 589.6 nm. A sugar selection
         ' on either tab falls back to None at any other wavelength, also when the high tab's None
         ' is already checked and raises no event; None and user stay shown.
-        If Not WaveLen(0).ToString("0.0") = CDbl(589.6).ToString("0.0") Then
+        If Not WaveLen(0).ToString("0.0") = (589.6).ToString("0.0") Then
             radbutHighTCSugar.Enabled = False
 
             If MelvizaTempComp = 1 And radbutHighTCNone.Checked Then radbutDirectTCNone_CheckedChanged(radbutHighTCNone, EventArgs.Empty)

@@ -36,15 +36,15 @@ Partial Public Class frmMain
         'loop until reach required wavelength or run out of available data
         Do
             tempint = tempint + 1
-            LightStr = CStr(LightVal(tempint).ToString("0.00"))
+            LightStr = LightVal(tempint).ToString("0.00")
             count = 0
-        Loop Until LightStr = count.ToString("0.00") Or CStr(LightVal(tempint).ToString("0.00")) = CStr(Wave.ToString("0.00"))
+        Loop Until LightStr = count.ToString("0.00") Or LightVal(tempint).ToString("0.00") = Wave.ToString("0.00")
 
         'check correct spectral line has been found
         'this should never occur but is present as a double check for the sake of safety!
         If LightVal(tempint) <> 0 Then
-            If CStr(LightLet(tempint)) <> "" Then
-                Return CStr(LightLet(tempint))
+            If LightLet(tempint) <> "" Then
+                Return LightLet(tempint)
             Else    ' this shouldn't occur but default to symmetrical equation
                 ' Without a letter, instruments 0, 1 and any other index fall back to x, y and z.
                 If InstrIndex = 0 Then
@@ -347,7 +347,7 @@ Partial Public Class frmMain
                 For j = 0 To ListViewSelection.Items(i).SubItems.Count - 1
                     ' Cell j is drawn at LeftMargin plus j times 22 mm, so it lines up under
                     ' header column j.
-                    graph.DrawString(ListViewSelection.Items(i).SubItems(j).Text, PrintFontText, Red, CInt(LeftMargin + (j * ColWidth)), lineoffset)
+                    graph.DrawString(ListViewSelection.Items(i).SubItems(j).Text, PrintFontText, Red, LeftMargin + (j * ColWidth), lineoffset)
                 Next j
                 lineoffset += PrintFontText.GetHeight(graph)
                 'check to see if printing needs to stop underneath signature
@@ -358,7 +358,7 @@ Partial Public Class frmMain
         Else    'only print selected items
             For k = 0 To ListViewSelection.SelectedItems.Count - 1
                 For l = 0 To ListViewSelection.SelectedItems(k).SubItems.Count - 1
-                    graph.DrawString(ListViewSelection.SelectedItems(k).SubItems(l).Text, PrintFontText, Red, CInt(LeftMargin + (l * ColWidth)), lineoffset)
+                    graph.DrawString(ListViewSelection.SelectedItems(k).SubItems(l).Text, PrintFontText, Red, LeftMargin + (l * ColWidth), lineoffset)
                 Next l
                 lineoffset += PrintFontText.GetHeight(graph)
                 'check to see if printing needs to stop underneath signature
@@ -370,17 +370,17 @@ Partial Public Class frmMain
 
         'Draw signature line and version number
         Using SignaturePen As New Pen(Drawing.Color.Black)
-            graph.DrawLine(SignaturePen, CInt(LeftMargin), CInt((PageHeight - TopMargin) - 12), CInt((PageWidth - LeftMargin)), CInt((PageHeight - TopMargin) - 12))
+            graph.DrawLine(SignaturePen, LeftMargin, (PageHeight - TopMargin) - 12, PageWidth - LeftMargin, (PageHeight - TopMargin) - 12)
         End Using
         'create and position companylogo
-        graph.DrawImage(My.Resources.bm_defaultheaderlogo, CInt(LeftMargin), CInt((PageHeight - TopMargin) - 10), 45, 15)
+        graph.DrawImage(My.Resources.bm_defaultheaderlogo, LeftMargin, (PageHeight - TopMargin) - 10, 45, 15)
 
         'Add version number at bottom of page
         tempstr = "Printed from " & Chr(34) & "Melviza Utility Program" & Chr(34)
         ' The footer text is right aligned by moving it left by its measured width from PageWidth
         ' less LeftMargin.
         Dim SizeOfString As System.Drawing.SizeF = graph.MeasureString(tempstr, PrintFormula)
-        graph.DrawString(tempstr, PrintFormula, Red, PageWidth - LeftMargin - SizeOfString.Width, CInt((PageHeight - TopMargin) - 10))
+        graph.DrawString(tempstr, PrintFormula, Red, PageWidth - LeftMargin - SizeOfString.Width, (PageHeight - TopMargin) - 10)
 
         tempstr = "Code: " & My.Application.Info.ProductName & " Version " & My.Application.Info.Version.Major.ToString("0") & Chr(65 + My.Application.Info.Version.Revision)
         SizeOfString = graph.MeasureString(tempstr, PrintFormula)

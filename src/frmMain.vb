@@ -10,7 +10,7 @@ Partial Public Class frmMain
 
 
         ' load code version
-        linklabVersion.Text = "Code: " & My.Application.Info.ProductName & " " & "Version" & " " & My.Application.Info.Version.Major.ToString("0") & Chr(CInt(Asc("A") + My.Application.Info.Version.Revision))
+        linklabVersion.Text = "Code: " & My.Application.Info.ProductName & " " & "Version" & " " & My.Application.Info.Version.Major.ToString("0") & Chr(Asc("A") + My.Application.Info.Version.Revision)
         ' Load default temperatures and compositions.
         TempDefault()
         ' Read settings file.
@@ -113,14 +113,14 @@ Partial Public Class frmMain
             ' Each light has its own setting string, A to C, for indexes 0 to 2.
             For i As Integer = 0 To 2
                 If i = 0 Then
-                    splitstrings = My.Settings.MelvizaSettingsA.Split(CChar(";"))
+                    splitstrings = My.Settings.MelvizaSettingsA.Split(";"c)
                 ElseIf i = 1 Then
-                    splitstrings = My.Settings.MelvizaSettingsB.Split(CChar(";"))
+                    splitstrings = My.Settings.MelvizaSettingsB.Split(";"c)
                 Else
-                    splitstrings = My.Settings.MelvizaSettingsC.Split(CChar(";"))
+                    splitstrings = My.Settings.MelvizaSettingsC.Split(";"c)
                 End If
                 Publics.MelvizaType(i) = CInt(splitstrings(0))
-                Publics.MeltChr(i) = CStr(splitstrings(1))
+                Publics.MeltChr(i) = splitstrings(1)
                 ' Parsed with uknumformat so a setting written on one locale reads back the same
                 ' on another.
                 Publics.WaveLen(i) = CSng(Convert.ToDouble(splitstrings(2), Publics.uknumformat))
@@ -134,8 +134,8 @@ Partial Public Class frmMain
         ' read UDTC settings
         Try
 
-            splitstrings = My.Settings.UDTC.Split(CChar(";"))
-            Publics.UDTCName = CStr(splitstrings(0))
+            splitstrings = My.Settings.UDTC.Split(";"c)
+            Publics.UDTCName = splitstrings(0)
             Publics.UDTCTemp = CSng(Convert.ToDouble(splitstrings(1), Publics.uknumformat))
 
             ' The UDTC string holds a name, a temperature and exactly nine table values, so field
@@ -149,7 +149,7 @@ Partial Public Class frmMain
         ' read DispSettings settings
         Try
 
-            splitstrings = My.Settings.DispSettings.Split(CChar(";"))
+            splitstrings = My.Settings.DispSettings.Split(";"c)
             Publics.DispMode = CInt(splitstrings(0))
             Publics.DispScale = CSng(Convert.ToDouble(splitstrings(1), Publics.uknumformat))
 
@@ -310,7 +310,7 @@ Partial Public Class frmMain
                 If indexval = 0 Then
                     ' copy text value into Melviza temp & then calc new np of main light.
                     Try
-                        Publics.MelvizaTemp(0) = CSng(textvalue)
+                        Publics.MelvizaTemp(0) = textvalue
                         ' The temperature is stored for light 0, but np and nsi20 are recomputed
                         ' for the light at Publics.AlterMelviza.
                         Publics.np(Publics.AlterMelviza) = CType(tempindex(Publics.MelvizaType(Publics.AlterMelviza), Publics.MeltChr(Publics.AlterMelviza), Publics.N20(Publics.AlterMelviza), Publics.MelvizaTemp(Publics.AlterMelviza), Publics.WaveLen(Publics.AlterMelviza)), Single)
