@@ -288,7 +288,7 @@ Public Class classUDS
         Dim colF(21) As Double
         Dim F As Double
         Dim colG(21) As Double
-        Dim combF As Double
+        Dim G As Double
         Dim sumXY(21) As Double
         Dim sumX(21) As Double
         Dim j As Integer
@@ -381,20 +381,20 @@ Public Class classUDS
                 D = 0
                 E = 0
                 F = 0
-                combF = 0
+                G = 0
                 'now calculate the coefficients
                 B = CellF(1) / colB(1)
                 If terms > 1 Then C = (CellF(3) - (B * colB(3))) / colC(3)
                 If terms > 2 Then D = (CellF(6) - (C * colC(6)) - (B * colB(6))) / colD(6)
                 If terms > 3 Then E = (CellF(10) - (D * colD(10)) - (C * colC(10)) - (B * colB(10))) / colE(10)
                 If terms > 4 Then F = (CellF(15) - (E * colE(15)) - (D * colD(15)) - (C * colC(15)) - (B * colB(15))) / colF(15)
-                If terms > 5 Then combF = (CellF(21) - (F * colF(21)) - (E * colE(21)) - (D * colD(21)) - (C * colC(21)) - (B * colB(21))) / colG(21)
+                If terms > 5 Then G = (CellF(21) - (F * colF(21)) - (E * colE(21)) - (D * colD(21)) - (C * colC(21)) - (B * colB(21))) / colG(21)
                 constants(0) = B
                 constants(1) = C
                 constants(2) = D
                 constants(3) = E
                 constants(4) = F
-                constants(5) = combF
+                constants(5) = G
                 Return True
             End If
         Catch ex As Exception

@@ -13,7 +13,7 @@ Partial Public Class frmMain
         Dim Error1 As Boolean
         ' The box index is 0 for temperature, 1 for the instrument scale, 2 for Brix, 3 for RI and
         ' 4 for the user scale. Any other box gives 5, which matches no branch below.
-        i = returnTxtHighIndex(txtObject)
+        i = returnTxtDirectIndex(txtObject)
         If e.KeyChar = Chr(13) Then
             Error1 = False
             Try
@@ -205,7 +205,7 @@ Partial Public Class frmMain
         Dim Index As Integer
         Dim Listing As ListViewItem = Nothing
         Dim RI1, RI2, RI3 As Double
-        Dim i As Double
+        Dim DispValue As Double
         Dim NoError As Boolean = True
 
         Index = returnTxtDispIndex(txtObject)
@@ -295,18 +295,18 @@ Partial Public Class frmMain
                         ' Full mode divides RI1 - 1 by RI2 - RI3. For example, RI1 1.5, RI2 1.505
                         ' and RI3 1.495 give 0.5 / 0.01 = 50. Partial mode scales the difference
                         ' instead: (1.51 - 1.50) * 1000 = 10.
-                        i = (RI1 - 1) / (RI2 - RI3)
+                        DispValue = (RI1 - 1) / (RI2 - RI3)
                     Else
-                        i = (RI1 - RI2) * DispScale
+                        DispValue = (RI1 - RI2) * DispScale
                     End If
 
 
                 Else
-                    i = 0
+                    DispValue = 0
                 End If
 
                 If NoError Then
-                    Listing.SubItems.Add(Format(i, DispFormat))
+                    Listing.SubItems.Add(Format(DispValue, DispFormat))
                     listviewDisp.Items.Insert(0, Listing)
                 End If
                 ' The inputs are cleared even when the ratio was refused. A parse failure instead

@@ -167,7 +167,7 @@ Partial Public Class frmMain
         Dim DispModeArray() As String = {"Full dispersion", "Partial dispersion"}
 
         ' The colors used for the document 
-        Dim Red As New SolidBrush(Color.Black)
+        Dim TextBrush As New SolidBrush(Color.Black)
 
         Dim lineoffset As New Single
         Dim graph As Graphics
@@ -227,33 +227,33 @@ Partial Public Class frmMain
         lineoffset += PrintFontHeader.GetHeight(graph)
         lineoffset += PrintFormula.GetHeight(graph)
 
-        graph.DrawString("Printing date:", PrintFormula, Red, LeftMargin, lineoffset)
-        graph.DrawString(Now.ToString, PrintFormula, Red, col2Start, lineoffset)
+        graph.DrawString("Printing date:", PrintFormula, TextBrush, LeftMargin, lineoffset)
+        graph.DrawString(Now.ToString, PrintFormula, TextBrush, col2Start, lineoffset)
         lineoffset += PrintFormula.GetHeight(graph) * 2
 
 
         If OperationMode = OperationModes.DirectReading Or OperationMode = OperationModes.HighAccuracy Then
             'Print direct or high accuracy mode settings
-            graph.DrawString("MELVIZA SETTINGS", PrintFontText, Red, LeftMargin, lineoffset)
+            graph.DrawString("MELVIZA SETTINGS", PrintFontText, TextBrush, LeftMargin, lineoffset)
             lineoffset += PrintFontText.GetHeight(graph) * 2
 
             If OperationMode = OperationModes.HighAccuracy Then
                 'only high accuracy mode displays these settings, direct mode uses default values only
-                graph.DrawString("Melviza Type:", PrintFontText, Red, LeftMargin, lineoffset)
+                graph.DrawString("Melviza Type:", PrintFontText, TextBrush, LeftMargin, lineoffset)
                 ' MelvizaType must be 0 to 2 and DispMode 0 or 1, or these array lookups throw.
-                graph.DrawString(MelvizaTypeArray(MelvizaType(0)), PrintFontText, Red, col3Start, lineoffset)
-                graph.DrawString("Melt Code:", PrintFontText, Red, col4Start, lineoffset)
-                graph.DrawString(MeltChr(0), PrintFontText, Red, col5Start, lineoffset)
+                graph.DrawString(MelvizaTypeArray(MelvizaType(0)), PrintFontText, TextBrush, col3Start, lineoffset)
+                graph.DrawString("Melt Code:", PrintFontText, TextBrush, col4Start, lineoffset)
+                graph.DrawString(MeltChr(0), PrintFontText, TextBrush, col5Start, lineoffset)
                 lineoffset += PrintFontText.GetHeight(graph)
 
-                graph.DrawString("Temperature:", PrintFontText, Red, LeftMargin, lineoffset)
-                graph.DrawString(MelvizaTemp(0).ToString("0.0") & "°C", PrintFontText, Red, col3Start, lineoffset)
-                graph.DrawString("Wavelength:", PrintFontText, Red, col4Start, lineoffset)
-                graph.DrawString(returnWaveLenDesc(WaveLen(0)), PrintFontText, Red, col5Start, lineoffset)
+                graph.DrawString("Temperature:", PrintFontText, TextBrush, LeftMargin, lineoffset)
+                graph.DrawString(MelvizaTemp(0).ToString("0.0") & "°C", PrintFontText, TextBrush, col3Start, lineoffset)
+                graph.DrawString("Wavelength:", PrintFontText, TextBrush, col4Start, lineoffset)
+                graph.DrawString(returnWaveLenDesc(WaveLen(0)), PrintFontText, TextBrush, col5Start, lineoffset)
                 lineoffset += PrintFontText.GetHeight(graph)
             End If
 
-            graph.DrawString("Compensation:", PrintFontText, Red, LeftMargin, lineoffset)
+            graph.DrawString("Compensation:", PrintFontText, TextBrush, LeftMargin, lineoffset)
             ' Values 0 and 1 use the fixed text. Any higher value prints the same "compensated to"
             ' text as the on-screen label.
             If MelvizaTempComp < 2 Then
@@ -261,83 +261,83 @@ Partial Public Class frmMain
             Else
                 tempstr = UDTCName & " compensated to " & UDTCTemp.ToString("0.0") & "°C"
             End If
-            graph.DrawString(tempstr, PrintFontText, Red, col3Start, lineoffset)
+            graph.DrawString(tempstr, PrintFontText, TextBrush, col3Start, lineoffset)
             lineoffset += PrintFontText.GetHeight(graph) * 2
         End If
 
         If OperationMode = OperationModes.Dispersion Then
             'Print three sets of dispersion settings
             For i = 0 To 2
-                graph.DrawString("MELVIZA (" & (i + 1).ToString & ") SETTINGS", PrintFontText, Red, LeftMargin, lineoffset)
+                graph.DrawString("MELVIZA (" & (i + 1).ToString & ") SETTINGS", PrintFontText, TextBrush, LeftMargin, lineoffset)
                 lineoffset += PrintFontText.GetHeight(graph) * 2
 
-                graph.DrawString("Melviza Type:", PrintFontText, Red, LeftMargin, lineoffset)
-                graph.DrawString(MelvizaTypeArray(MelvizaType(i)), PrintFontText, Red, col3Start, lineoffset)
-                graph.DrawString("Melt Code:", PrintFontText, Red, col5Start, lineoffset)
-                graph.DrawString(MeltChr(i), PrintFontText, Red, col6Start, lineoffset)
+                graph.DrawString("Melviza Type:", PrintFontText, TextBrush, LeftMargin, lineoffset)
+                graph.DrawString(MelvizaTypeArray(MelvizaType(i)), PrintFontText, TextBrush, col3Start, lineoffset)
+                graph.DrawString("Melt Code:", PrintFontText, TextBrush, col5Start, lineoffset)
+                graph.DrawString(MeltChr(i), PrintFontText, TextBrush, col6Start, lineoffset)
                 lineoffset += PrintFontText.GetHeight(graph)
 
-                graph.DrawString("Temperature:", PrintFontText, Red, LeftMargin, lineoffset)
-                graph.DrawString(MelvizaTemp(i).ToString("0.0") & "°C", PrintFontText, Red, col3Start, lineoffset)
-                graph.DrawString("Wavelength:", PrintFontText, Red, col5Start, lineoffset)
-                graph.DrawString(returnWaveLenDesc(WaveLen(i)), PrintFontText, Red, col6Start, lineoffset)
+                graph.DrawString("Temperature:", PrintFontText, TextBrush, LeftMargin, lineoffset)
+                graph.DrawString(MelvizaTemp(i).ToString("0.0") & "°C", PrintFontText, TextBrush, col3Start, lineoffset)
+                graph.DrawString("Wavelength:", PrintFontText, TextBrush, col5Start, lineoffset)
+                graph.DrawString(returnWaveLenDesc(WaveLen(i)), PrintFontText, TextBrush, col6Start, lineoffset)
                 lineoffset += PrintFontText.GetHeight(graph) * 2
             Next
 
             'Print dispersion settings
-            graph.DrawString("Dispersion Mode:", PrintFontText, Red, LeftMargin, lineoffset)
-            graph.DrawString(DispModeArray(DispMode), PrintFontText, Red, col3Start, lineoffset)
+            graph.DrawString("Dispersion Mode:", PrintFontText, TextBrush, LeftMargin, lineoffset)
+            graph.DrawString(DispModeArray(DispMode), PrintFontText, TextBrush, col3Start, lineoffset)
             lineoffset += PrintFontText.GetHeight(graph)
 
-            graph.DrawString("Dispersion Formula:", PrintFontText, Red, LeftMargin, lineoffset)
-            graph.DrawString(txtDispFormula.Text, PrintFontText, Red, col3Start, lineoffset)
+            graph.DrawString("Dispersion Formula:", PrintFontText, TextBrush, LeftMargin, lineoffset)
+            graph.DrawString(txtDispFormula.Text, PrintFontText, TextBrush, col3Start, lineoffset)
             lineoffset += PrintFontText.GetHeight(graph) * 2
         End If
 
         'Print each listview column header
         If OperationMode = OperationModes.DirectReading Then
             'direct reading mode
-            graph.DrawString("Temp", PrintFontText, Red, LeftMargin, lineoffset)
-            graph.DrawString("RI", PrintFontText, Red, col2Start, lineoffset)
-            graph.DrawString("Brix", PrintFontText, Red, col3Start, lineoffset)
-            graph.DrawString("RI TC", PrintFontText, Red, col4Start, lineoffset)
-            graph.DrawString(UDSName(UDSSelected), PrintFontText, Red, col5Start, lineoffset)
+            graph.DrawString("Temp", PrintFontText, TextBrush, LeftMargin, lineoffset)
+            graph.DrawString("RI", PrintFontText, TextBrush, col2Start, lineoffset)
+            graph.DrawString("Brix", PrintFontText, TextBrush, col3Start, lineoffset)
+            graph.DrawString("RI TC", PrintFontText, TextBrush, col4Start, lineoffset)
+            graph.DrawString(UDSName(UDSSelected), PrintFontText, TextBrush, col5Start, lineoffset)
         ElseIf OperationMode = OperationModes.HighAccuracy Then
             'high accuracy mode
-            graph.DrawString("Temp", PrintFontText, Red, LeftMargin, lineoffset)
-            graph.DrawString("Melviza", PrintFontText, Red, col2Start, lineoffset)
-            graph.DrawString("Brix", PrintFontText, Red, col3Start, lineoffset)
-            graph.DrawString("RI", PrintFontText, Red, col4Start, lineoffset)
-            graph.DrawString(UDSName(UDSSelected), PrintFontText, Red, col5Start, lineoffset)
+            graph.DrawString("Temp", PrintFontText, TextBrush, LeftMargin, lineoffset)
+            graph.DrawString("Melviza", PrintFontText, TextBrush, col2Start, lineoffset)
+            graph.DrawString("Brix", PrintFontText, TextBrush, col3Start, lineoffset)
+            graph.DrawString("RI", PrintFontText, TextBrush, col4Start, lineoffset)
+            graph.DrawString(UDSName(UDSSelected), PrintFontText, TextBrush, col5Start, lineoffset)
         Else
             'dispersion mode
-            graph.DrawString("Melviza (1)", PrintFontText, Red, LeftMargin, lineoffset)
-            graph.DrawString("Melviza (2)", PrintFontText, Red, col2Start, lineoffset)
-            graph.DrawString("Melviza (3)", PrintFontText, Red, col3Start, lineoffset)
-            graph.DrawString("RI (1)", PrintFontText, Red, col4Start, lineoffset)
-            graph.DrawString("RI (2)", PrintFontText, Red, col5Start, lineoffset)
-            graph.DrawString("RI (3)", PrintFontText, Red, col6Start, lineoffset)
-            graph.DrawString("Dispersion", PrintFontText, Red, col7Start, lineoffset)
+            graph.DrawString("Melviza (1)", PrintFontText, TextBrush, LeftMargin, lineoffset)
+            graph.DrawString("Melviza (2)", PrintFontText, TextBrush, col2Start, lineoffset)
+            graph.DrawString("Melviza (3)", PrintFontText, TextBrush, col3Start, lineoffset)
+            graph.DrawString("RI (1)", PrintFontText, TextBrush, col4Start, lineoffset)
+            graph.DrawString("RI (2)", PrintFontText, TextBrush, col5Start, lineoffset)
+            graph.DrawString("RI (3)", PrintFontText, TextBrush, col6Start, lineoffset)
+            graph.DrawString("Dispersion", PrintFontText, TextBrush, col7Start, lineoffset)
         End If
         lineoffset += PrintFontText.GetHeight(graph)
 
         'Print header underline
         If OperationMode = OperationModes.DirectReading Or OperationMode = OperationModes.HighAccuracy Then
             'direct reading mode and high accuracy mode
-            graph.DrawString("_______", PrintFontText, Red, LeftMargin, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col2Start, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col3Start, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col4Start, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col5Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, LeftMargin, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col2Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col3Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col4Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col5Start, lineoffset)
         Else
             'dispersion mode
-            graph.DrawString("_______", PrintFontText, Red, LeftMargin, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col2Start, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col3Start, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col4Start, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col5Start, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col6Start, lineoffset)
-            graph.DrawString("_______", PrintFontText, Red, col7Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, LeftMargin, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col2Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col3Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col4Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col5Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col6Start, lineoffset)
+            graph.DrawString("_______", PrintFontText, TextBrush, col7Start, lineoffset)
         End If
         lineoffset += PrintFontText.GetHeight(graph) * 2
 
@@ -347,7 +347,7 @@ Partial Public Class frmMain
                 For j = 0 To ListViewSelection.Items(i).SubItems.Count - 1
                     ' Cell j is drawn at LeftMargin plus j times 22 mm, so it lines up under
                     ' header column j.
-                    graph.DrawString(ListViewSelection.Items(i).SubItems(j).Text, PrintFontText, Red, LeftMargin + (j * ColWidth), lineoffset)
+                    graph.DrawString(ListViewSelection.Items(i).SubItems(j).Text, PrintFontText, TextBrush, LeftMargin + (j * ColWidth), lineoffset)
                 Next j
                 lineoffset += PrintFontText.GetHeight(graph)
                 'check to see if printing needs to stop underneath signature
@@ -358,7 +358,7 @@ Partial Public Class frmMain
         Else    'only print selected items
             For k = 0 To ListViewSelection.SelectedItems.Count - 1
                 For l = 0 To ListViewSelection.SelectedItems(k).SubItems.Count - 1
-                    graph.DrawString(ListViewSelection.SelectedItems(k).SubItems(l).Text, PrintFontText, Red, LeftMargin + (l * ColWidth), lineoffset)
+                    graph.DrawString(ListViewSelection.SelectedItems(k).SubItems(l).Text, PrintFontText, TextBrush, LeftMargin + (l * ColWidth), lineoffset)
                 Next l
                 lineoffset += PrintFontText.GetHeight(graph)
                 'check to see if printing needs to stop underneath signature
@@ -380,15 +380,15 @@ Partial Public Class frmMain
         ' The footer text is right aligned by moving it left by its measured width from PageWidth
         ' less LeftMargin.
         Dim SizeOfString As System.Drawing.SizeF = graph.MeasureString(tempstr, PrintFormula)
-        graph.DrawString(tempstr, PrintFormula, Red, PageWidth - LeftMargin - SizeOfString.Width, (PageHeight - TopMargin) - 10)
+        graph.DrawString(tempstr, PrintFormula, TextBrush, PageWidth - LeftMargin - SizeOfString.Width, (PageHeight - TopMargin) - 10)
 
         tempstr = "Code: " & My.Application.Info.ProductName & " Version " & My.Application.Info.Version.Major.ToString("0") & Chr(65 + My.Application.Info.Version.Revision)
         SizeOfString = graph.MeasureString(tempstr, PrintFormula)
-        graph.DrawString(tempstr, PrintFormula, Red, PageWidth - LeftMargin - SizeOfString.Width, (PageHeight - TopMargin) + PrintFormula.GetHeight(graph) - 10)
+        graph.DrawString(tempstr, PrintFormula, TextBrush, PageWidth - LeftMargin - SizeOfString.Width, (PageHeight - TopMargin) + PrintFormula.GetHeight(graph) - 10)
         PrintFontHeader.Dispose()
         PrintFontText.Dispose()
         PrintFormula.Dispose()
-        Red.Dispose()
+        TextBrush.Dispose()
     End Sub
 
     Private Sub butsUDTC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDirectUDTC.Click, butHighUDTC.Click

@@ -3,7 +3,7 @@ Public Class frmMelviza
     Dim TempMeltMin As Double, TempMeltMax As Double
     Dim TempMeltMin2 As Double, TempMeltMax2 As Double 'This is a dealing with double (two) melt code limits for Melviza accuracy tuning
 
-    Private Sub frmMelvizaSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMelviza_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'This routine displays the coded variables from the configuration files of individual Abbes in a human-readable form on the dialogue box
         'It takes the guesswork out of configuring the Melviza for operation.
         Dim i As Integer, Wave As String, IndexWave As Integer = -1

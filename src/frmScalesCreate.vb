@@ -25,18 +25,18 @@ Public Class frmScalesCreate
         listviewSource.Items.Clear()
 
         For point = 0 To uds.sourcedata.Count - 1
-            Dim pnfo As New ListViewItem
-            pnfo.Text = uds.sourcedata(point).ri.ToString("0.00000")
-            pnfo.SubItems.Add(uds.sourcedata(point).brix.ToString("0.00"))
-            pnfo.SubItems.Add(uds.sourcedata(point).actual.ToString(uds.actnumformat))
+            Dim row As New ListViewItem
+            row.Text = uds.sourcedata(point).ri.ToString("0.00000")
+            row.SubItems.Add(uds.sourcedata(point).brix.ToString("0.00"))
+            row.SubItems.Add(uds.sourcedata(point).actual.ToString(uds.actnumformat))
             If uds.sourcedata.Count >= 2 Then
-                pnfo.SubItems.Add(uds.sourcedata(point).calc.ToString(uds.actnumformat))
-                pnfo.SubItems.Add(uds.sourcedata(point).err.ToString(uds.actnumformat))
+                row.SubItems.Add(uds.sourcedata(point).calc.ToString(uds.actnumformat))
+                row.SubItems.Add(uds.sourcedata(point).err.ToString(uds.actnumformat))
             Else
-                pnfo.SubItems.Add("-")
-                pnfo.SubItems.Add("-")
+                row.SubItems.Add("-")
+                row.SubItems.Add("-")
             End If
-            listviewSource.Items.Add(pnfo)
+            listviewSource.Items.Add(row)
         Next
     End Sub
 
@@ -47,31 +47,31 @@ Public Class frmScalesCreate
 
             If noofpairsofterms > 2 Then noofpairsofterms = 2
             For pair = 0 To noofpairsofterms
-                Dim pnfo As New ListViewItem
+                Dim row As New ListViewItem
 
                 ' Rows pair the constants as A/D, B/E and C/F, from constants(pair) and
                 ' constants(3 + pair). With 5 terms the rows are A/D, B/E and C alone; with 2
                 ' terms only A and B show.
-                pnfo.Text = Chr(65 + pair)
-                pnfo.SubItems.Add(uds.constants(pair).ToString("0.00000E+00"))
+                row.Text = Chr(65 + pair)
+                row.SubItems.Add(uds.constants(pair).ToString("0.00000E+00"))
                 If pair = 0 Then
                     If uds.noofterms > 3 Then
-                        pnfo.SubItems.Add("D")
-                        pnfo.SubItems.Add(uds.constants(3 + pair).ToString("0.00000E+00"))
+                        row.SubItems.Add("D")
+                        row.SubItems.Add(uds.constants(3 + pair).ToString("0.00000E+00"))
                     End If
                 ElseIf pair = 1 Then
                     If uds.noofterms > 4 Then
-                        pnfo.SubItems.Add("E")
-                        pnfo.SubItems.Add(uds.constants(3 + pair).ToString("0.00000E+00"))
+                        row.SubItems.Add("E")
+                        row.SubItems.Add(uds.constants(3 + pair).ToString("0.00000E+00"))
                     End If
                 Else
                     If uds.noofterms > 5 Then
-                        pnfo.SubItems.Add("F")
-                        pnfo.SubItems.Add(uds.constants(3 + pair).ToString("0.00000E+00"))
+                        row.SubItems.Add("F")
+                        row.SubItems.Add(uds.constants(3 + pair).ToString("0.00000E+00"))
                     End If
                 End If
 
-                listviewTerms.Items.Add(pnfo)
+                listviewTerms.Items.Add(row)
             Next
 
             If UDSAvailable < UDSMaxAvailable Then

@@ -24,7 +24,7 @@ Public Class frmScalesCreatePoint
     End Sub
 
 
-    Private Sub frmPoint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmScalesCreatePoint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'The form title
         If frmMode = frmModes.newpoint Then
             Me.Text = "Enter new sample data"
