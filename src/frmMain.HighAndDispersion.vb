@@ -13,7 +13,7 @@ Partial Public Class frmMain
         Dim Error1 As Boolean
         ' The box index is 0 for temperature, 1 for the instrument scale, 2 for Brix, 3 for RI and
         ' 4 for the user scale. Any other box gives 5, which matches no branch below.
-        i = returnTxtDirectIndex(txtObject)
+        i = returnTxtHighIndex(txtObject)
         If e.KeyChar = Chr(13) Then
             Error1 = False
             Try
@@ -170,7 +170,7 @@ Partial Public Class frmMain
     Private Sub txtHigh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHighTemp.Leave, txtHighRITC.Leave, txtHighUDS.Leave, txtHighBrix.Leave, txtHighMelviza.Leave
         Dim txtObject As TextBox = DirectCast(sender, TextBox)
         Dim i As Integer
-        i = returnTxtDirectIndex(txtObject)
+        i = returnTxtHighIndex(txtObject)
         If Not i = 0 Then
             txtObject.Text = ""
         End If
