@@ -70,7 +70,7 @@ Module graph
 
     Public Sub GraphPoint(ByRef c As Short, ByRef OutputForm As PictureBox)
         Dim i As Short, x As Short, y As Short, x2 As Short, y2 As Short
-        Dim MyGraphics As Graphics, Colour As Integer
+        Dim MyGraphics As Graphics
         Dim Pen1, Pen2 As System.Drawing.Pen
 
         MyGraphics = OutputForm.CreateGraphics
@@ -80,11 +80,6 @@ Module graph
         MyGraphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         For i = 0 To NoSets - 1
             Application.DoEvents()
-            If i = 0 Then
-                Colour = RGB(255, 0, 0)
-            Else
-                Colour = RGB(0, 0, 255)
-            End If
             Dim p1, p2, t1, t2
             For n As Short = 1 To NoPoints(i)
                 p1 = Points(i, 0, n)

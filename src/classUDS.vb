@@ -100,8 +100,7 @@ Public Class classUDS
             calculatedritobrix = calculatedritobrix + (const3 * ((rivalue - 1.33) ^ 3))
             calculatedritobrix = calculatedritobrix + (const4 * ((rivalue - 1.33) ^ 4))
             calculatedritobrix = calculatedritobrix + (const5 * ((rivalue - 1.33) ^ 5))
-            ritobrix = calculatedritobrix
-            Return ritobrix
+            Return calculatedritobrix
         End Function
 
         Sub rito_calc_and_err()
@@ -146,8 +145,7 @@ Public Class classUDS
                     End If
                     count = count + 1
                 Loop Until brixset = True Or count = 100
-                brixtori = ri
-                Return brixtori
+                Return ri
         End Function
 
     End Class
@@ -302,7 +300,7 @@ Public Class classUDS
         ' More than 6 terms index past the 22-entry columns, and the Catch turns that into a False
         ' return.
         Try
-            If NoofDataTerms >= terms And NoofDataTerms > 1 And NoofDataTerms > 1 Then
+            If NoofDataTerms >= terms And NoofDataTerms > 1 Then
                 'initialize columns
                 For i As Integer = 0 To 21
                     colB(i) = 0

@@ -147,7 +147,6 @@ Partial Public Class frmMain
                 ListViewSelection = listviewDisp
         End Select
 
-        Dim tempstr As String = ""
         ' The selection decides only whether anything prints. Print raises PrintPage for a single
         ' page.
         If ListViewSelection.Items.Count > 0 Then
@@ -157,7 +156,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub printer_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles printer.PrintPage
-        Dim FormFont As Font = Me.Font
         Dim PrintFontHeader As New Font("Arial", 16, FontStyle.Regular, GraphicsUnit.Point)
         Dim PrintFontText As New Font("Arial", 9, FontStyle.Regular, GraphicsUnit.Point)
         Dim PrintFormula As New Font("Arial", 9, FontStyle.Italic, GraphicsUnit.Point)
@@ -169,7 +167,7 @@ Partial Public Class frmMain
         ' The colors used for the document 
         Dim TextBrush As New SolidBrush(Color.Black)
 
-        Dim lineoffset As New Single
+        Dim lineoffset As Single
         Dim graph As Graphics
 
         'Get margins and define printable page

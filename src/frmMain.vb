@@ -258,7 +258,6 @@ Partial Public Class frmMain
         Dim UDStc As Double
 
         indexval = returnTxtDirectIndex(directtxtobject)
-        newti = Nothing
 
         ' only attempt to read in textbox if enter key is pressed.
         If e.KeyChar = vbCr Then

@@ -1,5 +1,5 @@
 Public Class frmMelviza
-    Dim Wavelengths As Double, Limits As Double
+    Dim Limits As Double
     Dim TempMeltMin As Double, TempMeltMax As Double
     Dim TempMeltMin2 As Double, TempMeltMax2 As Double 'This is a dealing with double (two) melt code limits for Melviza accuracy tuning
 

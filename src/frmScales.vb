@@ -20,7 +20,6 @@ Public Class frmScales
 
     Private Sub butEdit_Click(sender As Object, e As System.EventArgs) Handles butEdit.Click
         If listboxScales.SelectedItems.Count <> 1 Then Exit Sub
-        Dim index As Integer = 0
 
         FormMode = returnUDSIndex()
 

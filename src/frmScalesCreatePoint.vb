@@ -19,11 +19,6 @@ Public Class frmScalesCreatePoint
     Public frmMode As frmModes
     Public datapoint As datapoint
 
-    Private Sub frmScalesCreatePoint_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
-
-    End Sub
-
-
     Private Sub frmScalesCreatePoint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'The form title
         If frmMode = frmModes.newpoint Then
