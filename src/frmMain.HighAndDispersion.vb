@@ -14,7 +14,7 @@ Partial Public Class frmMain
         ' The box index is 0 for temperature, 1 for the instrument scale, 2 for Brix, 3 for RI and
         ' 4 for the user scale. Any other box gives 5, which matches no branch below.
         i = returnTxtHighIndex(txtObject)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             Error1 = False
             Try
                 ' Text that does not parse, such as a sign alone, is refused like a value out of
@@ -209,7 +209,7 @@ Partial Public Class frmMain
         Dim NoError As Boolean = True
 
         Index = returnTxtDispIndex(txtObject)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             Try
                 MelvizaScaleVal = CType(txtObject.Text, Double)
             Catch ex As Exception
@@ -394,7 +394,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub txtDispScaling_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDispScaling.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             txtDispMelvizaA.Focus()
         End If
     End Sub
@@ -597,7 +597,7 @@ Partial Public Class frmMain
         Dim Result As Integer
         Dim Culture As System.Globalization.CultureInfo
         Culture = System.Globalization.CultureInfo.CurrentCulture
-        If Not KeyPress = 8 Then
+        If Not KeyPress = Keys.Back Then
             ' State 0 allows a sign, digits or the separator. State 1 allows digits or the
             ' separator. State 2 allows digits only. The state follows the last sign, digit or
             ' separator found in Text.

@@ -116,7 +116,7 @@ Partial Public Class frmMain
                     ' Removes the trailing list separator, which is one character long for
                     ' cultures such as "," or ";". Each row ends with CR LF.
                     tempstr = tempstr.Substring(0, tempstr.Length - 1)
-                    tempstr &= Chr(13) & Chr(10)
+                    tempstr &= vbCrLf
                 Next
             Else 'only copy selected items
                 For k = 0 To ListViewSelection.SelectedItems.Count - 1
@@ -125,7 +125,7 @@ Partial Public Class frmMain
                             System.Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator
                     Next
                     tempstr = tempstr.Substring(0, tempstr.Length - 1)
-                    tempstr &= Chr(13) & Chr(10)
+                    tempstr &= vbCrLf
                 Next
             End If
             ' Clipboard.SetText throws on an empty string. The row count check above means at

@@ -151,7 +151,7 @@ Public Class frmScalesCreatePoint
 
     Private Sub txtRIorBrix_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRI.KeyPress, txtBrix.KeyPress
         'When a user presses Enter in the RI or Brix textbox, focus goes to the Actual textbox.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             txtActual.Focus()
             txtActual.SelectAll()
         End If
@@ -159,7 +159,7 @@ Public Class frmScalesCreatePoint
 
     Private Sub txtActual_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtActual.KeyPress
         'When a user presses Enter in the Actual textbox, a click of the OK button results.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             ' The OK handler does not use its arguments, so passing Nothing is enough.
             butOK_Click(Nothing, Nothing)
         End If
